@@ -1,0 +1,74 @@
+Imports HTMLEditorControl
+Partial Public Class frmEmailWizard
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents ContextMenuStripHelp As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents UserManualToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RegistrationToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OrderingInformationToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ZaltaRioHomePagteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SystemInformationToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AboutEasyEmailSenderToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuStripTools As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents MergeEmailListsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WhoisQueryToolToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VerifyEmailAddressToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents TipsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents imageCollection2 As DevExpress.Utils.ImageCollection
+    Friend WithEvents ImageList2 As System.Windows.Forms.ImageList
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Protected Friend WithEvents XtraTabControl1 As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents XtraTabPage1 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents Panel13 As System.Windows.Forms.Panel
+    Friend WithEvents cmdAddIndividualAddress As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdRemoveIndividualAddress As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdAddAddressFile As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdRemoveAddressFile As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton3 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents lvIndividualAddresses As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader4 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents lvAddressFiles As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents XtraTabPage3 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents Panel11 As System.Windows.Forms.Panel
+    Friend WithEvents SimpleButton5 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdAddToDontSendIndList As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdRemoveFromDontSendIndList As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdAddToDontSendList As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdRemoveFromDontSendList As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents lvDontSendIndAddresses As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader5 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents lvDontSendAddressFiles As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader6 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader7 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader8 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents XtraTabPage2 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents Panel12 As System.Windows.Forms.Panel
+    Friend WithEvents cmdAddWord As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdRemoveWord As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdAddDomain As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdRemoveDomain As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SimpleButton6 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents lvDomainExludeList As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader10 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents lvWordExcludeList As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader9 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents XtraTabPage4 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents grpSendingSreen As System.Windows.Forms.Panel
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents txtSentEmails As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents txtUndeliverableEmails As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtTotalEmails As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,883 @@
+Option Compare Text
+Imports System.IO
+Imports System.Text
+Partial Public Class frmEmailWizard
+    Inherits DevExpress.XtraEditors.XtraForm
+
+
+    ''' <summary>
+    ''' Typed as Object and passed straight to Split as the separator, so it is converted to a
+    ''' string when used.
+    ''' </summary>
+    Public Delimiter As Object
+
+    ''' <summary>
+    ''' Each pair takes the next row, so inserting an entry shifts the row index of every later one.
+    ''' The array must already have at least 28 rows and 2 columns when this runs, or the first
+    ''' assignment past its bounds throws.
+    ''' </summary>
+    Private Sub InitCharset()
+        Dim i As Integer, j As Short, k As Short
+        Dim sCodePage As String
+        i = 0
+
+        sCodePage = System.Text.Encoding.Default.HeaderName
+
+
+        ' Row 0. The index i advances after every pair.
+        m_arCharset(i, 0) = "Arabic(Windows)"
+        m_arCharset(i, 1) = "windows-1256"
+        i += 1
+
+        m_arCharset(i, 0) = "Baltic(ISO)"
+        m_arCharset(i, 1) = "iso-8859-4"
+        i += 1
+
+        m_arCharset(i, 0) = "Baltic(Windows)"
+        m_arCharset(i, 1) = "windows-1257"
+        i += 1
+
+        m_arCharset(i, 0) = "Central Euporean(ISO)"
+        m_arCharset(i, 1) = "iso-8859-2"
+        i += 1
+
+        m_arCharset(i, 0) = "Central Euporean(Windows)"
+        m_arCharset(i, 1) = "windows-1250"
+        i += 1
+
+        m_arCharset(i, 0) = "Chinese Simplified(GB18030)"
+        m_arCharset(i, 1) = "GB18030"
+        i += 1
+
+        m_arCharset(i, 0) = "Chinese Simplified(GB2312)"
+        m_arCharset(i, 1) = "gb2312"
+        i += 1
+
+        m_arCharset(i, 0) = "Chinese Simplified(HZ)"
+        m_arCharset(i, 1) = "hz-gb-2312"
+        i += 1
+
+        m_arCharset(i, 0) = "Chinese Traditional(Big5)"
+        m_arCharset(i, 1) = "big5"
+        i += 1
+
+        m_arCharset(i, 0) = "Cyrillic(ISO)"
+        m_arCharset(i, 1) = "iso-8859-5"
+        i += 1
+
+        m_arCharset(i, 0) = "Cyrillic(KOI8-R)"
+        m_arCharset(i, 1) = "koi8-r"
+        i += 1
+
+        m_arCharset(i, 0) = "Cyrillic(KOI8-U)"
+        m_arCharset(i, 1) = "koi8-u"
+        i += 1
+
+        m_arCharset(i, 0) = "Cyrillic(Windows)"
+        m_arCharset(i, 1) = "windows-1251"
+        i += 1
+
+        m_arCharset(i, 0) = "Greek(ISO)"
+        m_arCharset(i, 1) = "iso-8859-7"
+        i += 1
+
+        m_arCharset(i, 0) = "Greek(Windows)"
+        m_arCharset(i, 1) = "windows-1253"
+        i += 1
+
+        m_arCharset(i, 0) = "Hebrew(Windows)"
+        m_arCharset(i, 1) = "windows-1255"
+        i += 1
+
+        m_arCharset(i, 0) = "Japanese(JIS)"
+        m_arCharset(i, 1) = "iso-2022-jp"
+        i += 1
+
+        m_arCharset(i, 0) = "Korean"
+        m_arCharset(i, 1) = "ks_c_5601-1987"
+        i += 1
+
+        m_arCharset(i, 0) = "Korean(EUC)"
+        m_arCharset(i, 1) = "euc-kr"
+        i += 1
+
+        m_arCharset(i, 0) = "Latin 9(ISO)"
+        m_arCharset(i, 1) = "iso-8859-15"
+        i += 1
+
+        m_arCharset(i, 0) = "Thai(Windows)"
+        m_arCharset(i, 1) = "windows-874"
+        i += 1
+
+        m_arCharset(i, 0) = "Turkish(ISO)"
+        m_arCharset(i, 1) = "iso-8859-9"
+        i += 1
+
+        m_arCharset(i, 0) = "Turkish(Windows)"
+        m_arCharset(i, 1) = "windows-1254"
+        i += 1
+
+        m_arCharset(i, 0) = "Unicode(UTF-7)"
+        m_arCharset(i, 1) = "utf-7"
+        i += 1
+
+        m_arCharset(i, 0) = "Unicode(UTF-8)"
+        m_arCharset(i, 1) = "utf-8"
+        i += 1
+
+        m_arCharset(i, 0) = "Vietnames(Windows)"
+        m_arCharset(i, 1) = "windows-1258"
+        i += 1
+
+        m_arCharset(i, 0) = "Western European(ISO)"
+        m_arCharset(i, 1) = "iso-8859-1"
+        i += 1
+
+        ' Last row, index 27. After this i equals 28, the number of rows filled.
+        m_arCharset(i, 0) = "Western European(Windows)"
+        m_arCharset(i, 1) = "Windows-1252"
+        i += 1
+
+    End Sub
+
+    Private Sub UserManualToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UserManualToolStripMenuItem.Click
+        Call RunHelp()
+    End Sub
+
+    ''' <summary>
+    ''' Opens Help.chm from the application folder. On Error Resume Next means any exception from
+    ''' ShowHelp is dropped rather than raised to the menu handler.
+    ''' </summary>
+    Private Sub RunHelp()
+        On Error Resume Next
+
+        Help.ShowHelp(Me, Application.StartupPath & "\Help.chm")
+    End Sub
+
+    ''' <summary>
+    ''' The registration form is shown modally. Me.Refresh repaints this form only after that dialog
+    ''' has closed.
+    ''' </summary>
+    Private Sub RegistrationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RegistrationToolStripMenuItem.Click
+        On Error Resume Next
+
+        Dim frReg As New Register
+        frReg.ShowDialog()
+        Me.Refresh()
+
+    End Sub
+
+
+    ''' <summary>
+    ''' Process.Start hands the address to the system's default handler. Any failure is ignored by
+    ''' On Error Resume Next.
+    ''' </summary>
+    Private Sub OrderingInformationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OrderingInformationToolStripMenuItem.Click
+        On Error Resume Next
+
+        Process.Start("http://www.vendor.example/purchase.aspx")
+
+    End Sub
+
+    Private Sub ZaltaRioHomePagteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZaltaRioHomePagteToolStripMenuItem.Click
+        On Error Resume Next
+
+        Process.Start("http://www.vendor.example/VisitWebsite.aspx")
+
+    End Sub
+
+    ''' <summary>
+    ''' Launches the helper executable from the application folder with normal focus. The empty
+    ''' Catch drops any failure, such as the file being absent.
+    ''' </summary>
+    Private Sub SystemInformationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SystemInformationToolStripMenuItem.Click
+        Try
+            Shell(Application.StartupPath & "\SystemInformation.exe", AppWinStyle.NormalFocus)
+        Catch ex As Exception
+
+        End Try
+
+    End Sub
+
+    Private Sub AboutEasyEmailSenderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutEasyEmailSenderToolStripMenuItem.Click
+        On Error Resume Next
+
+        Dim frAboutUs As frmAboutUs
+        frAboutUs = New frmAboutUs
+        frAboutUs.ShowDialog()
+        Me.Refresh()
+    End Sub
+
+    Private Sub MergeEmailListsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MergeEmailListsToolStripMenuItem.Click
+        Dim frm As New frmTools
+
+        frm.ShowDialog()
+    End Sub
+
+    Private Sub WhoisQueryToolToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WhoisQueryToolToolStripMenuItem.Click
+        Dim frm As New frmWhois
+
+        frm.ShowDialog()
+    End Sub
+
+    Private Sub VerifyEmailAddressToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VerifyEmailAddressToolStripMenuItem.Click
+        Dim frm As New frmCheckOne
+
+        frm.ShowDialog()
+
+    End Sub
+
+    ''' <summary>
+    ''' On the first activation only, the theme is loaded and the tips window may be shown. On every
+    ''' activation the two Remove buttons are re-enabled or disabled to match whether their lists
+    ''' have items.
+    ''' </summary>
+    Private Sub frmEmailWizard_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        On Error Resume Next
+
+        If FormLoadedFlag = False Then
+
+
+            Call LoadTheme()
+
+
+            ' The stored setting is read as a string, with "True" as the default, then converted
+            ' to Boolean, so tips appear until a different value is saved. If the stored text
+            ' cannot be converted, Resume Next skips the assignment and bShowTips keeps its
+            ' default of False.
+            Dim bShowTips As Boolean = CType(GetSetting("EasyEmailSender", "Settings", "ShowTips", CType(True, String)), Boolean)
+
+            If bShowTips Then
+                Dim frm As New frmTips
+                ' Show, not ShowDialog, so the tips window is modeless and the wizard stays usable
+                ' beside it.
+                frm.Show()
+            End If
+
+            ' Set only after the theme and tips steps, so that block never repeats during the
+            ' form's lifetime.
+            FormLoadedFlag = True
+
+
+        End If
+
+        ' Rechecked on each activation because the lists may have changed while another window had
+        ' focus.
+        If lvWordExcludeList.Items.Count = 0 Then
+            cmdRemoveWord.Enabled = False
+        Else
+            cmdRemoveWord.Enabled = True
+        End If
+
+        If lvDomainExludeList.Items.Count = 0 Then
+            cmdRemoveDomain.Enabled = False
+        Else
+            cmdRemoveDomain.Enabled = True
+        End If
+
+
+    End Sub
+
+    ''' <summary>
+    ''' End stops the whole process at once, so any other open forms are closed without their own
+    ''' closing events.
+    ''' </summary>
+    Private Sub frmEmailWizard_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        End
+
+
+    End Sub
+
+
+    ''' <summary>
+    ''' FormClosing runs before FormClosed, so the session log and skin name are saved before the
+    ''' End statement stops the process.
+    ''' </summary>
+    Private Sub frmEmailWizard_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+
+
+        Call SaveCurrentSessionLog()
+
+        Call SaveTheme()
+
+    End Sub
+
+
+    ''' <summary>
+    ''' Under On Error Resume Next, a failure in any step here does not stop the later steps from
+    ''' running.
+    ''' </summary>
+    Private Sub frmEmailWizard_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        On Error Resume Next
+
+        ' With tab headers hidden, pages change only through code that sets SelectedTabPageIndex,
+        ' as ShowEmailSendScreen and ShowExcludeListScreen do.
+        XtraTabControl1.ShowTabHeader = DevExpress.Utils.DefaultBoolean.False
+
+        ' Gives fMessage a reference to this form.
+        fMessage.fMain = Me
+
+
+        ' Runs before anything else in Load, so the charset table is filled before the form is
+        ' shown.
+        Call InitCharset()
+
+        Call LoadRemoveWordsList()
+        Call LoadDomainList()
+
+        ' The title suffix depends only on gbRegStatus as it stands when the form loads.
+        If gbRegStatus = True Then
+            Me.Text = Me.Text + " (Pro Version)"
+        Else
+            Me.Text = Me.Text + " (FREE Version)"
+
+
+        End If
+    End Sub
+
+
+    ''' <summary>
+    ''' Stores the active skin name under Settings, key Theme. A failure to write is ignored.
+    ''' </summary>
+    Private Sub SaveTheme()
+        On Error Resume Next
+
+        SaveSetting("EasyEmailSender", "Settings", "Theme", Me.DefaultLookAndFeel1.LookAndFeel.ActiveSkinName)
+
+    End Sub
+
+    ''' <summary>
+    ''' Makes the form visible and jumps to the fourth tab page, index 3. On that page Next is
+    ''' disabled and Send is enabled.
+    ''' </summary>
+    Public Sub ShowEmailSendScreen()
+        On Error Resume Next
+
+        Me.Visible = True
+        XtraTabControl1.SelectedTabPageIndex = 3
+        cmdNext.Enabled = False
+        cmdSendMail.Enabled = True
+
+    End Sub
+
+    ''' <summary>
+    ''' Jumps to tab page index 2 with both Back and Next enabled.
+    ''' </summary>
+    Public Sub ShowExcludeListScreen()
+        On Error Resume Next
+
+
+        Me.Visible = True
+        XtraTabControl1.SelectedTabPageIndex = 2
+        cmdBack.Enabled = True
+        cmdNext.Enabled = True
+
+
+    End Sub
+
+    ''' <summary>
+    ''' If rwords.txt is missing, the list is left untouched. Otherwise the list is cleared and
+    ''' refilled with one item per line, blank lines included. DoEvents keeps the window responsive
+    ''' during long files, and any error ends loading silently, keeping the items added so far.
+    ''' </summary>
+    Private Sub LoadRemoveWordsList()
+        Try
+            If Not (File.Exists(Application.StartupPath & "\rwords.txt")) Then Exit Sub
+
+            Dim m_Reader As StreamReader
+            m_Reader = New StreamReader(Application.StartupPath & "\rwords.txt", False)
+
+            Dim lstItem As ListViewItem
+            lvWordExcludeList.Items.Clear()
+            Dim i As Int32
+            While m_Reader.Peek() <> -1
+                lstItem = New System.Windows.Forms.ListViewItem
+                ' Index into the list view's image list.
+                lstItem.ImageIndex = 12
+                lstItem.Text = m_Reader.ReadLine
+                lvWordExcludeList.Items.Add(lstItem)
+                Application.DoEvents()
+            End While
+
+            m_Reader.Close()
+
+        Catch ex As Exception
+
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Overwrites rwords.txt (append is False) with one item per line. This is the same format
+    ''' LoadRemoveWordsList reads back.
+    ''' </summary>
+    Private Sub SaveRemoveWordsList()
+        Try
+            Dim m_Writer As StreamWriter
+            m_Writer = New StreamWriter(Application.StartupPath & "\rwords.txt", False)
+            Dim i As Short
+
+            ' The loop counter is a Short, so a list longer than 32,767 items overflows and the
+            ' empty Catch ends the save.
+            For i = 0 To lvWordExcludeList.Items.Count - 1
+                m_Writer.WriteLine(lvWordExcludeList.Items(i).Text)
+            Next
+
+            m_Writer.Close()
+
+        Catch ex As Exception
+
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Writes the domain list to rdomains.txt in the same one-item-per-line format that
+    ''' LoadDomainList reads.
+    ''' </summary>
+    Private Sub SaveDomainList()
+        Try
+            Dim m_Writer As StreamWriter
+            m_Writer = New StreamWriter(Application.StartupPath & "\rdomains.txt", False)
+            Dim i As Short
+
+            For i = 0 To lvDomainExludeList.Items.Count - 1
+                m_Writer.WriteLine(lvDomainExludeList.Items(i).Text)
+            Next
+
+            m_Writer.Close()
+
+        Catch ex As Exception
+
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Unlike LoadRemoveWordsList, this does not clear the list first, so each call appends to the
+    ''' rows already present.
+    ''' </summary>
+    Private Sub LoadDomainList()
+        Try
+            If Not (File.Exists(Application.StartupPath & "\rdomains.txt")) Then Exit Sub
+
+
+            Dim m_Reader As StreamReader
+            m_Reader = New StreamReader(Application.StartupPath & "\rdomains.txt", False)
+
+            Dim lstItem As ListViewItem
+
+            While m_Reader.Peek() <> -1
+                lstItem = New System.Windows.Forms.ListViewItem
+                lstItem.Text = m_Reader.ReadLine
+                lstItem.ImageIndex = 12
+                lvDomainExludeList.Items.Add(lstItem)
+                Application.DoEvents()
+            End While
+
+            m_Reader.Close()
+
+        Catch ex As Exception
+
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Flow: pick a file, stage every line in TempAddressFile, then let frmImport set the import
+    ''' fields. Next, record an AddressFileInfo in RemoveAddressFiles and have ProccessRemoveList
+    ''' replace its line count with the valid-address count. A row is added to
+    ''' lvDontSendAddressFiles only when that count is above 0.
+    ''' </summary>
+    Private Sub OpenRemoveList()
+
+        Dim m_Reader As StreamReader
+
+        Dim dblCount As Long
+        Dim nfo As New AddressFileInfo
+
+        Dim sFullPathName As String
+        Dim sFileName As String
+
+        ' The last folder used is kept in the registry. "c:\" is the starting folder the first
+        ' time.
+        Dim sStartDir As String = GetRegistrySetting("EasyEmailSender", "Settings", "RemoveListFolderStartDir", "c:\")
+        Try
+            OpenFileDialog1.Title = "Open Email Address File"
+            OpenFileDialog1.Filter = "Text|*.txt|Comma Separated|*.csv|All|*.*"
+            ' Cleared so that a cancelled dialog leaves an empty name, which fails File.Exists
+            ' below instead of reusing the previous path.
+            OpenFileDialog1.FileName = ""
+
+            OpenFileDialog1.InitialDirectory = sStartDir
+            OpenFileDialog1.ShowDialog()
+
+
+            sFullPathName = OpenFileDialog1.FileName
+            If Not (File.Exists(sFullPathName)) Then Exit Sub
+
+
+            sStartDir = System.IO.Path.GetDirectoryName(sFullPathName)
+            ' The folder is saved as soon as a real file is chosen, even if the import is later
+            ' abandoned.
+            SaveRegistrySetting("EasyEmailSender", "Settings", "RemoveListFolderStartDir", sStartDir)
+
+            ' Cleared so records from a previously opened file cannot mix with this one.
+            TempAddressFile.Clear()
+
+            nfo.ImportFilePath = sFullPathName
+
+
+            Me.Cursor = Cursors.WaitCursor
+
+            m_Reader = New StreamReader(sFullPathName, False)
+            Dim rec As EmailRecord
+
+            While m_Reader.Peek() <> -1
+                rec = New EmailRecord
+                rec.EmailAddress = ""
+                rec.Comments = ""
+                rec.MxServer = ""
+                rec.SessionLog = ""
+                rec.ValidAddress = False
+                ' Only the raw line is kept here. The address is pulled out later by the Proccess
+                ' routine according to the record type.
+                rec.RawAddressRecord = m_Reader.ReadLine
+
+                TempAddressFile.Add(rec)
+                ' Total lines read, valid or not. It becomes the entry's starting EmailRecords
+                ' before the Proccess routine overwrites it.
+                dblCount += 1
+            End While
+            m_Reader.Close()
+
+            Me.Cursor = Cursors.Default
+
+
+            Dim frImport As frmImport = New frmImport
+            frImport.frm = Me
+            ' The dialog is given this form. The import fields copied below are read only after it
+            ' closes.
+            frImport.ShowDialog()
+
+            ' Also true for an empty file, since no lines were staged, so no entry is created.
+            If TempAddressFile.Count = 0 Then Exit Sub
+
+            nfo.FirstRowContainsFeildNames = FirstRowContainsFeildNames
+            nfo.Delimiter = Delimiter
+            nfo.EmailRecords = dblCount
+            nfo.TextQualifier = TextQualifier
+            nfo.VerifyColumnIndex = VerifyColumnIndex
+            nfo.ImportFileRecType = ImportFileRecType
+
+            RemoveAddressFiles.Add(nfo)
+
+            ' Passes the index of the entry just added. Example: with two remove lists already
+            ' loaded, this one is index 2. If its file has 5 lines and 3 of them pass
+            ' IsEMailAddress, EmailRecords for index 2 goes from 5 to 3.
+            Call ProccessRemoveList(CShort(RemoveAddressFiles.Count - 1))
+            If RemoveAddressFiles((RemoveAddressFiles.Count - 1)).EmailRecords = 0 Then
+                MsgBox("No valid email addresses could be extracted from the text file!", MsgBoxStyle.Exclamation)
+                Exit Sub
+            End If
+
+            Dim lstItem As New ListViewItem
+            lstItem.Text = sFullPathName
+            lstItem.SubItems.Add(Me.GetFileTypeDescription(ImportFileRecType))
+            lstItem.SubItems.Add(nfo.EmailRecords.ToString)
+            lstItem.ImageIndex = 11
+            lvDontSendAddressFiles.Items.Add(lstItem)
+
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Counts the valid addresses in the newest staged file and stores the count in
+    ''' RemoveAddressFiles(ListIndex). It switches on the form-level ImportFileRecType and other
+    ''' import fields, not on the entry's stored copies, so it is only correct right after the
+    ''' import dialog. Under On Error Resume Next, a failing statement is skipped. For example, a
+    ''' delimited row with too few fields keeps the empty address it was created with.
+    ''' </summary>
+    Private Sub ProccessRemoveList(ByVal ListIndex As Int16)
+        Dim rCount As Long = 0
+        Dim i As Long
+        Dim sCommas() As String
+        Dim sLine As String
+        Dim j As Integer
+        On Error Resume Next
+
+        Select Case ImportFileRecType
+            ' The whole raw line is the candidate address, untrimmed.
+            Case RecordType.ONE_ADDRESS_PER_LINE
+                For i = 0 To TempAddressFile.Count - 1
+                    TempAddressFile.Item(i).EmailAddress = TempAddressFile.Item(i).RawAddressRecord
+                    If IsEMailAddress(TempAddressFile.Item(i).EmailAddress, "") Then
+                        rCount += 1
+                    End If
+                Next
+                RemoveAddressFiles((ListIndex)).EmailRecords = rCount
+
+            Case RecordType.DELIMITED
+                For i = 0 To TempAddressFile.Count - 1
+                    sCommas = Split(TempAddressFile.Item(i).RawAddressRecord, Delimiter)
+                    ' The header row is flagged Finished but still tested below, so it adds to the
+                    ' count only if its column text passes IsEMailAddress.
+                    If FirstRowContainsFeildNames = True And i = 0 Then
+                        TempAddressFile.Item(i).Finished = True
+                    End If
+
+                    If TextQualifier <> "" Then
+                        TempAddressFile.Item(i).EmailAddress = Replace(sCommas(VerifyColumnIndex), TextQualifier, "", , sCommas(VerifyColumnIndex).Length)
+                    Else
+                        TempAddressFile.Item(i).EmailAddress = sCommas(VerifyColumnIndex)
+                    End If
+                    If IsEMailAddress(TempAddressFile.Item(i).EmailAddress, "") Then
+                        rCount += 1
+                    End If
+                Next
+                RemoveAddressFiles((ListIndex)).EmailRecords = rCount
+
+            Case RecordType.PLAIN_TEXT
+                TempAddressFile.Clear()
+
+                Dim m_Reader As StreamReader
+                m_Reader = New StreamReader(RemoveAddressFiles((ListIndex)).ImportFilePath.ToString, False)
+
+                While m_Reader.Peek() <> -1
+                    sLine = m_Reader.ReadLine
+
+                    sCommas = Split(sLine, " ")
+                    For j = 0 To sCommas.Length - 1
+                        If IsEMailAddress(sCommas(j), "") Then
+                            rCount += 1
+                        End If
+                    Next
+                End While
+
+                m_Reader.Close()
+                RemoveAddressFiles((ListIndex)).EmailRecords = rCount
+
+            ' Each raw line goes through GetEmailFromMailListRecord, and only its result is
+            ' tested.
+            Case RecordType.MAIL_LIST_FORMAT
+                For i = 0 To TempAddressFile.Count - 1
+                    TempAddressFile.Item(i).EmailAddress = GetEmailFromMailListRecord(TempAddressFile.Item(i).RawAddressRecord)
+
+                    If IsEMailAddress(TempAddressFile.Item(i).EmailAddress, "") Then
+                        rCount += 1
+                    End If
+
+                Next
+                RemoveAddressFiles((ListIndex)).EmailRecords = rCount
+
+
+        End Select
+
+
+    End Sub
+
+
+    ''' <summary>
+    ''' The same flow as OpenRemoveList, but the result goes to SendAddressFiles and lvAddressFiles,
+    ''' with its own registry key for the start folder and image index 0.
+    ''' </summary>
+    Private Sub OpenRecipList()
+
+        Dim m_Reader As StreamReader
+
+        Dim dblCount As Long
+        Dim nfo As New AddressFileInfo
+
+        Dim sFullPathName As String
+        Dim sFileName As String
+
+        Dim sStartDir As String = GetRegistrySetting("EasyEmailSender", "Settings", "RecipListFolderStartDir", "c:\")
+        Try
+            OpenFileDialog1.Title = "Open Email Address File"
+            OpenFileDialog1.Filter = "Text|*.txt|Comma Separated|*.csv|All|*.*"
+            OpenFileDialog1.FileName = ""
+
+            OpenFileDialog1.InitialDirectory = sStartDir
+            OpenFileDialog1.ShowDialog()
+
+
+            sFullPathName = OpenFileDialog1.FileName
+            If Not (File.Exists(sFullPathName)) Then Exit Sub
+
+
+            sStartDir = System.IO.Path.GetDirectoryName(sFullPathName)
+            SaveRegistrySetting("EasyEmailSender", "Settings", "RecipListFolderStartDir", sStartDir)
+
+            TempAddressFile.Clear()
+
+            nfo.ImportFilePath = sFullPathName
+
+
+            Me.Cursor = Cursors.WaitCursor
+
+            m_Reader = New StreamReader(sFullPathName, False)
+            Dim rec As EmailRecord
+
+            While m_Reader.Peek() <> -1
+                rec = New EmailRecord
+                rec.EmailAddress = ""
+                rec.Comments = ""
+                rec.MxServer = ""
+                rec.SessionLog = ""
+                rec.ValidAddress = False
+                rec.RawAddressRecord = m_Reader.ReadLine
+
+                TempAddressFile.Add(rec)
+                dblCount += 1
+            End While
+            m_Reader.Close()
+
+            Me.Cursor = Cursors.Default
+
+
+            Dim frImport As frmImport = New frmImport
+            frImport.frm = Me
+            frImport.ShowDialog()
+
+            If TempAddressFile.Count = 0 Then Exit Sub
+
+            nfo.FirstRowContainsFeildNames = FirstRowContainsFeildNames
+            nfo.Delimiter = Delimiter
+            nfo.EmailRecords = dblCount
+            nfo.TextQualifier = TextQualifier
+            nfo.VerifyColumnIndex = VerifyColumnIndex
+            nfo.ImportFileRecType = ImportFileRecType
+
+            SendAddressFiles.Add(nfo)
+
+            ' As in OpenRemoveList, the entry's line count is replaced by the number of addresses
+            ' that pass IsEMailAddress, and a count of 0 stops before a row is added.
+            Call ProccessRecipList(CShort(SendAddressFiles.Count - 1))
+            If SendAddressFiles((SendAddressFiles.Count - 1)).EmailRecords = 0 Then
+                MsgBox("No valid email addresses could be extracted from the text file!", MsgBoxStyle.Exclamation)
+                Exit Sub
+            End If
+
+            Dim lstItem As New ListViewItem
+            lstItem.Text = sFullPathName
+            lstItem.SubItems.Add(Me.GetFileTypeDescription(ImportFileRecType))
+            lstItem.SubItems.Add(nfo.EmailRecords.ToString)
+            lstItem.ImageIndex = 0
+            lvAddressFiles.Items.Add(lstItem)
+
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Mirrors ProccessRemoveList but writes to SendAddressFiles. A parsing change made in one
+    ''' should be made in the other, or counts for the two list types will disagree.
+    ''' </summary>
+    Private Sub ProccessRecipList(ByVal ListIndex As Int16)
+        Dim rCount As Long = 0
+        Dim i As Long
+        Dim sCommas() As String
+        Dim sLine As String
+        Dim j As Integer
+        On Error Resume Next
+
+        Select Case ImportFileRecType
+            Case RecordType.ONE_ADDRESS_PER_LINE
+                For i = 0 To TempAddressFile.Count - 1
+                    TempAddressFile.Item(i).EmailAddress = TempAddressFile.Item(i).RawAddressRecord
+                    If IsEMailAddress(TempAddressFile.Item(i).EmailAddress, "") Then
+                        rCount += 1
+                    End If
+                Next
+                SendAddressFiles((ListIndex)).EmailRecords = rCount
+
+            Case RecordType.DELIMITED
+                For i = 0 To TempAddressFile.Count - 1
+                    sCommas = Split(TempAddressFile.Item(i).RawAddressRecord, Delimiter)
+                    If FirstRowContainsFeildNames = True And i = 0 Then
+                        TempAddressFile.Item(i).Finished = True
+                    End If
+
+                    If TextQualifier <> "" Then
+                        TempAddressFile.Item(i).EmailAddress = Replace(sCommas(VerifyColumnIndex), TextQualifier, "", , sCommas(VerifyColumnIndex).Length)
+                    Else
+                        TempAddressFile.Item(i).EmailAddress = sCommas(VerifyColumnIndex)
+                    End If
+                    If IsEMailAddress(TempAddressFile.Item(i).EmailAddress, "") Then
+                        rCount += 1
+                    End If
+                Next
+                SendAddressFiles((ListIndex)).EmailRecords = rCount
+
+            Case RecordType.PLAIN_TEXT
+                TempAddressFile.Clear()
+
+                Dim m_Reader As StreamReader
+                m_Reader = New StreamReader(SendAddressFiles((ListIndex)).ImportFilePath.ToString, False)
+
+                While m_Reader.Peek() <> -1
+                    sLine = m_Reader.ReadLine
+
+                    sCommas = Split(sLine, " ")
+                    For j = 0 To sCommas.Length - 1
+                        If IsEMailAddress(sCommas(j), "") Then
+                            rCount += 1
+                        End If
+                    Next
+                End While
+
+                m_Reader.Close()
+                SendAddressFiles((ListIndex)).EmailRecords = rCount
+
+            Case RecordType.MAIL_LIST_FORMAT
+                For i = 0 To TempAddressFile.Count - 1
+                    TempAddressFile.Item(i).EmailAddress = GetEmailFromMailListRecord(TempAddressFile.Item(i).RawAddressRecord)
+
+                    If IsEMailAddress(TempAddressFile.Item(i).EmailAddress, "") Then
+                        rCount += 1
+                    End If
+
+                Next
+                SendAddressFiles((ListIndex)).EmailRecords = rCount
+
+
+        End Select
+
+    End Sub
+
+    ''' <summary>
+    ''' Supplies the type column text for both list views. A value not matched by any Case returns
+    ''' Nothing, the default for a String function.
+    ''' </summary>
+    Private Function GetFileTypeDescription(ByVal desc As RecordType) As String
+
+        On Error Resume Next
+
+        Select Case desc
+            Case RecordType.DELIMITED
+                GetFileTypeDescription = "Delimited"
+            Case RecordType.MAIL_LIST_FORMAT
+                GetFileTypeDescription = "Mail List"
+            Case RecordType.ONE_ADDRESS_PER_LINE
+                GetFileTypeDescription = "One Address Per Line"
+            Case RecordType.PLAIN_TEXT
+                GetFileTypeDescription = "Text"
+
+        End Select
+
+    End Function
+
+    ''' <summary>
+    ''' The flag is set before ResetForm runs.
+    ''' </summary>
+    Private Sub CancelSending()
+        On Error Resume Next
+
+        m_bcancel = True
+        Call ResetForm()
+    End Sub
+
+End Class
