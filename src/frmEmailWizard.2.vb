@@ -871,6 +871,156 @@ Partial Public Class frmEmailWizard
     End Function
 
     ''' <summary>
+    ''' Asks for one line of text; an empty answer is refused with sEmptyMessage and gives "".
+    ''' </summary>
+    Private Function AskForEntry(ByVal sPrompt As String, ByVal sTitle As String, ByVal sEmptyMessage As String) As String
+        Dim sEntry As String = Trim(InputBox(sPrompt, sTitle))
+        If sEntry = "" Then MsgBox(sEmptyMessage, MsgBoxStyle.Exclamation)
+        Return sEntry
+    End Function
+
+    ''' <summary>
+    ''' Asks for an email address and adds it to lv; an empty or invalid address is refused with a
+    ''' message that gives IsEMailAddress's reason.
+    ''' </summary>
+    Private Sub AddTypedAddress(ByVal lv As ListView, ByVal cmdRemove As Control, ByVal sTitle As String, ByVal nImage As Integer)
+        Dim sReason As String = ""
+        Dim sAddress As String = AskForEntry("Enter the email address:", sTitle, "Please enter an email address!")
+        If sAddress = "" Then Exit Sub
+        If Not IsEMailAddress(sAddress, sReason) Then
+            MsgBox("Invalid email address: " & sReason & "!", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+        lv.Items.Add(sAddress, nImage)
+        cmdRemove.Enabled = True
+    End Sub
+
+    ''' <summary>
+    ''' Removes the selected rows of lv (nothing when none is selected) and leaves cmdRemove enabled
+    ''' only while rows remain.
+    ''' </summary>
+    Private Sub RemoveSelectedItems(ByVal lv As ListView, ByVal cmdRemove As Control)
+        For i As Integer = lv.SelectedItems.Count - 1 To 0 Step -1
+            lv.Items.Remove(lv.SelectedItems(i))
+        Next
+        cmdRemove.Enabled = lv.Items.Count > 0
+    End Sub
+
+    ''' <summary>
+    ''' Removes the selected file row of lv together with its import settings in Files.
+    ''' </summary>
+    Private Sub RemoveSelectedFile(ByVal lv As ListView, ByVal Files As ArrayList, ByVal cmdRemove As Control)
+        For Each lstItem As ListViewItem In lv.SelectedItems
+            For Each nfo As AddressFileInfo In Files
+                If nfo.ImportFilePath = lstItem.Text Then
+                    Files.Remove(nfo)
+                    Exit For
+                End If
+            Next
+        Next
+        RemoveSelectedItems(lv, cmdRemove)
+    End Sub
+
+    Private Sub cmdAddIndividualAddress_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddIndividualAddress.Click
+        AddTypedAddress(lvIndividualAddresses, cmdRemoveIndividualAddress, "Add Recipient", 0)
+    End Sub
+
+    Private Sub cmdRemoveIndividualAddress_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRemoveIndividualAddress.Click
+        RemoveSelectedItems(lvIndividualAddresses, cmdRemoveIndividualAddress)
+    End Sub
+
+    Private Sub cmdAddAddressFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddAddressFile.Click
+        OpenRecipList()
+        cmdRemoveAddressFile.Enabled = lvAddressFiles.Items.Count > 0
+    End Sub
+
+    Private Sub cmdRemoveAddressFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRemoveAddressFile.Click
+        RemoveSelectedFile(lvAddressFiles, SendAddressFiles, cmdRemoveAddressFile)
+    End Sub
+
+    Private Sub cmdAddToDontSendIndList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddToDontSendIndList.Click
+        AddTypedAddress(lvDontSendIndAddresses, cmdRemoveFromDontSendIndList, "Add Address Not To Send To", 11)
+    End Sub
+
+    Private Sub cmdRemoveFromDontSendIndList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRemoveFromDontSendIndList.Click
+        RemoveSelectedItems(lvDontSendIndAddresses, cmdRemoveFromDontSendIndList)
+    End Sub
+
+    Private Sub cmdAddToDontSendList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddToDontSendList.Click
+        OpenRemoveList()
+        cmdRemoveFromDontSendList.Enabled = lvDontSendAddressFiles.Items.Count > 0
+    End Sub
+
+    Private Sub cmdRemoveFromDontSendList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRemoveFromDontSendList.Click
+        RemoveSelectedFile(lvDontSendAddressFiles, RemoveAddressFiles, cmdRemoveFromDontSendList)
+    End Sub
+
+    Private Sub cmdAddWord_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddWord.Click
+        Dim sWord As String = AskForEntry("Enter the word or phrase to exclude:", "Add Word / Phrase", "Please enter a word or phrase!")
+        If sWord = "" Then Exit Sub
+        lvWordExcludeList.Items.Add(sWord, 12)
+        cmdRemoveWord.Enabled = True
+        SaveRemoveWordsList()
+    End Sub
+
+    Private Sub cmdRemoveWord_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRemoveWord.Click
+        RemoveSelectedItems(lvWordExcludeList, cmdRemoveWord)
+        SaveRemoveWordsList()
+    End Sub
+
+    Private Sub cmdAddDomain_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddDomain.Click
+        Dim sDomain As String = AskForEntry("Enter the domain or top level domain to exclude:", "Add Domain", "Please enter a domain!")
+        If sDomain = "" Then Exit Sub
+        lvDomainExludeList.Items.Add(sDomain, 12)
+        cmdRemoveDomain.Enabled = True
+        SaveDomainList()
+    End Sub
+
+    Private Sub cmdRemoveDomain_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRemoveDomain.Click
+        RemoveSelectedItems(lvDomainExludeList, cmdRemoveDomain)
+        SaveDomainList()
+    End Sub
+
+    ''' <summary>
+    ''' Steps back one page, the mirror of cmdNext_Click: from the send page back to the message
+    ''' form, which stands between pages 2 and 3.
+    ''' </summary>
+    Private Sub cmdBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBack.Click
+        On Error Resume Next
+
+        Select Case XtraTabControl1.SelectedTabPageIndex
+            Case 1
+                XtraTabControl1.SelectedTabPageIndex = 0
+                cmdBack.Enabled = False
+            Case 2
+                XtraTabControl1.SelectedTabPageIndex = 1
+            Case 3
+                Me.Visible = False
+                fMessage.Show()
+                XtraTabControl1.SelectedTabPageIndex = 2
+                cmdNext.Enabled = True
+                cmdSendMail.Enabled = False
+        End Select
+    End Sub
+
+    Private Sub cmdHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHelp.Click
+        ContextMenuStripHelp.Show(cmdHelp, New Point(0, cmdHelp.Height))
+    End Sub
+
+    Private Sub cmdTools_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTools.Click
+        ContextMenuStripTools.Show(cmdTools, New Point(0, cmdTools.Height))
+    End Sub
+
+    Private Sub cmdSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSettings.Click
+        ContextMenuStripSettings.Show(cmdSettings, New Point(0, cmdSettings.Height))
+    End Sub
+
+    Private Sub TipsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TipsToolStripMenuItem.Click
+        Dim frm As New frmTips
+        frm.Show()
+    End Sub
+
+    ''' <summary>
     ''' The flag is set before ResetForm runs.
     ''' </summary>
     Private Sub CancelSending()

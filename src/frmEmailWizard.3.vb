@@ -16,7 +16,7 @@ Partial Public Class frmEmailWizard
     ''' to 3 also hides the wizard and shows fMessage. No case handles page 3, so clicking there
     ''' does nothing, though Next is already disabled by then.
     ''' </summary>
-    Private Sub cmdNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNext.Click
       '------------------------------------------------------------------------------------------------------------
       'Purpose        : Move to the next screen
       'Trigger        : When the Forward button has been clicked
@@ -57,7 +57,7 @@ Partial Public Class frmEmailWizard
     ''' the click starts a send run; if it does, the click only requests cancellation. EndsWith here
     ''' is a .NET string method, so Option Compare Text does not affect this test.
     ''' </summary>
-    Private Sub cmdSendMail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdSendMail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSendMail.Click
       '------------------------------------------------------------------------------------------------------------
       'Purpose        : Start sending or telll the sending process to quit pre-maturly
       'Trigger        : When the Send Mail button has been clicked
@@ -87,7 +87,7 @@ Partial Public Class frmEmailWizard
     End Sub
 
 
-    Private Sub mnuSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSettings.Click
       '------------------------------------------------------------------------------------------------------------
       'Purpose        : Just for the fun of it :D make the menu work...
       'Trigger        : When clicking on the settings menu of fmain
@@ -101,7 +101,7 @@ Partial Public Class frmEmailWizard
 
     End Sub
 
-    Private Sub CarmelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CarmelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CarmelToolStripMenuItem.Click
       '------------------------------------------------------------------------------------------------------------
       'Purpose        : Set the skin to carmel
       'Trigger        : When the menu option called Carmel is clicked
@@ -132,7 +132,7 @@ Partial Public Class frmEmailWizard
 
     End Sub
 
-    Private Sub mnuThemeLilian_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuThemeLilian_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuThemeLilian.Click
       '------------------------------------------------------------------------------------------------------------
       'Purpose        : Set the skin to Lilian
       'Trigger        : When the menu is clicked
@@ -158,7 +158,7 @@ Partial Public Class frmEmailWizard
 
     End Sub
 
-    Private Sub TheAsphaltWorldToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TheAsphaltWorldToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TheAsphaltWorldToolStripMenuItem.Click
       '------------------------------------------------------------------------------------------------------------
       'Purpose        : Set the skin to The Asphalt World
       'Trigger        : When the menu is clicked
@@ -184,7 +184,7 @@ Partial Public Class frmEmailWizard
 
     End Sub
 
-    Private Sub IMaginaryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub IMaginaryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IMaginaryToolStripMenuItem.Click
       '------------------------------------------------------------------------------------------------------------
       'Purpose        : Set the skin to iMaginary
       'Trigger        : When the menu is clicked
@@ -210,7 +210,7 @@ Partial Public Class frmEmailWizard
 
     End Sub
 
-    Private Sub BlueTheme_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BlueTheme_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BlueTheme.Click
       '------------------------------------------------------------------------------------------------------------
       'Purpose        : Set the skin to Blue
       'Trigger        : When the menu is clicked
@@ -235,7 +235,7 @@ Partial Public Class frmEmailWizard
 
     End Sub
 
-    Private Sub Office2007BlackTheme_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Office2007BlackTheme_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Office2007BlackTheme.Click
       '------------------------------------------------------------------------------------------------------------
       'Purpose        : Set the skin to Office 2007 Black
       'Trigger        : When the menu is clicked
@@ -261,7 +261,7 @@ Partial Public Class frmEmailWizard
 
     End Sub
 
-    Private Sub Office2007SilverTheme_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Office2007SilverTheme_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Office2007SilverTheme.Click
       '------------------------------------------------------------------------------------------------------------
       'Purpose        : Set the skin to office 2007 Silve
       'Trigger        : When the menu is clicked
@@ -287,7 +287,7 @@ Partial Public Class frmEmailWizard
 
     End Sub
 
-    Private Sub BlackTheme_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BlackTheme_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BlackTheme.Click
       '------------------------------------------------------------------------------------------------------------
       'Purpose        : Set the skin to blak
       'Trigger        : When the menu is clicked
@@ -312,7 +312,7 @@ Partial Public Class frmEmailWizard
 
     End Sub
 
-    Private Sub Office2007BlueTheme_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Office2007BlueTheme_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Office2007BlueTheme.Click
       '------------------------------------------------------------------------------------------------------------
       'Purpose        : Set the skin to office 2007 blue
       'Trigger        : When the menu is clicked
@@ -391,7 +391,7 @@ Partial Public Class frmEmailWizard
     End Sub
 
 
-    Private Sub cmdLogs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdLogs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLogs.Click
       '------------------------------------------------------------------------------------------------------------
       'Purpose        : Show the popup menu
       'Trigger        : Clicking commandbutton on screen 4
@@ -412,7 +412,7 @@ Partial Public Class frmEmailWizard
 
     End Sub
 
-    Private Sub LogViewerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LogViewerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LogViewerToolStripMenuItem.Click
       '------------------------------------------------------------------------------------------------------------
       'Purpose        : View the csv logs
       'Trigger        : When the event is clicked
@@ -426,7 +426,7 @@ Partial Public Class frmEmailWizard
 
     End Sub
 
-    Private Sub ToolStripMenuItemExportLog_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItemExportLog_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItemExportLog.Click
       '------------------------------------------------------------------------------------------------------------
       'Purpose        : Export the current email session log
       'Trigger        : When the menu option is clicked
@@ -437,7 +437,7 @@ Partial Public Class frmEmailWizard
 
     End Sub
 
-    Private Sub ToolStripMenuItemViewOutPutFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItemViewOutPutFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItemViewOutPutFolder.Click
       '------------------------------------------------------------------------------------------------------------
       'Purpose        : Open the log output folder
       'Trigger        : When the menu option is clicked
@@ -571,7 +571,7 @@ Partial Public Class frmEmailWizard
 
       ' Month and day are not zero-padded and are followed by a space and the year. Now() is read
       ' separately for each part rather than once.
-      sTimeStamp = Month(Now()) & "-" & Day(Now()) & " " & Year(Now()) & " " & sTime
+      sTimeStamp = Month(Now()) & "-" & DateAndTime.Day(Now()) & " " & Year(Now()) & " " & sTime
 
       Return sTimeStamp
 
@@ -627,11 +627,384 @@ Partial Public Class frmEmailWizard
 
     End Sub
 
-    Private Sub ViewSessionLogToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ViewSessionLogToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewSessionLogToolStripMenuItem.Click
 
       ' Writes the current session to the temporary file and shows it; see ViewCurrentSessionLog.
       ViewCurrentSessionLog()
 
+    End Sub
+
+    ''' <summary>
+    ''' The valid addresses of one imported file, read by the settings it was imported with, by the
+    ''' rules ProccessRecipList counts with.
+    ''' </summary>
+    Private Function ReadAddressFile(ByVal nfo As AddressFileInfo) As List(Of String)
+      Dim sAddresses As New List(Of String)
+      Dim sCandidates As New List(Of String)
+      Dim sCommas() As String
+      Dim i As Integer = 0
+
+      For Each sLine As String In System.IO.File.ReadAllLines(nfo.ImportFilePath)
+        Select Case nfo.ImportFileRecType
+          Case RecordType.ONE_ADDRESS_PER_LINE
+            sCandidates.Add(sLine)
+          Case RecordType.DELIMITED
+            sCommas = Split(sLine, nfo.Delimiter)
+            If Not (nfo.FirstRowContainsFeildNames And i = 0) And nfo.VerifyColumnIndex < sCommas.Length Then
+              If nfo.TextQualifier <> "" Then
+                sCandidates.Add(Replace(sCommas(nfo.VerifyColumnIndex), nfo.TextQualifier, ""))
+              Else
+                sCandidates.Add(sCommas(nfo.VerifyColumnIndex))
+              End If
+            End If
+          Case RecordType.PLAIN_TEXT
+            sCandidates.AddRange(Split(sLine, " "))
+          Case RecordType.MAIL_LIST_FORMAT
+            sCandidates.Add(GetEmailFromMailListRecord(sLine))
+        End Select
+        i += 1
+      Next
+
+      For Each sCandidate As String In sCandidates
+        If IsEMailAddress(sCandidate, "") Then sAddresses.Add(Trim(sCandidate))
+      Next
+      Return sAddresses
+    End Function
+
+    ''' <summary>
+    ''' TempAddressFile becomes the session list: the individual addresses, then those of every
+    ''' recipient file, each valid address once.
+    ''' </summary>
+    Private Sub MergeRecipientLists()
+      Dim sAddresses As New List(Of String)
+      Dim rec As EmailRecord
+
+      For Each lstItem As ListViewItem In lvIndividualAddresses.Items
+        sAddresses.Add(Trim(lstItem.Text))
+      Next
+      For Each nfo As AddressFileInfo In SendAddressFiles
+        sAddresses.AddRange(ReadAddressFile(nfo))
+      Next
+
+      TempAddressFile.Clear()
+      For Each sAddress As String In sAddresses.Distinct(StringComparer.OrdinalIgnoreCase)
+        rec = New EmailRecord
+        rec.EmailAddress = sAddress
+        rec.RawAddressRecord = sAddress
+        rec.SessionLog = ""
+        TempAddressFile.Add(rec)
+      Next
+    End Sub
+
+    ''' <summary>
+    ''' Drops from the session list every address of the remove list and of its files.
+    ''' </summary>
+    Private Sub ProcessRemoveListsOnRecipLists()
+      Dim sRemove As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
+
+      For Each lstItem As ListViewItem In lvDontSendIndAddresses.Items
+        sRemove.Add(Trim(lstItem.Text))
+      Next
+      For Each nfo As AddressFileInfo In RemoveAddressFiles
+        sRemove.UnionWith(ReadAddressFile(nfo))
+      Next
+
+      TempAddressFile.RemoveAll(Function(rec) sRemove.Contains(rec.EmailAddress))
+    End Sub
+
+    ''' <summary>
+    ''' Drops the addresses that hold an excluded word or phrase, and those whose domain is, or ends
+    ''' in, an excluded domain or top level domain.
+    ''' </summary>
+    Private Sub ProcessExcludeLists()
+      Dim sWords As New List(Of String)
+      Dim sDomains As New List(Of String)
+
+      For Each lstItem As ListViewItem In lvWordExcludeList.Items
+        If Trim(lstItem.Text) <> "" Then sWords.Add(Trim(lstItem.Text))
+      Next
+      For Each lstItem As ListViewItem In lvDomainExludeList.Items
+        If Trim(lstItem.Text) <> "" Then sDomains.Add(Trim(lstItem.Text).TrimStart("@"c, "."c))
+      Next
+
+      TempAddressFile.RemoveAll(Function(rec)
+                                  Dim sDomain As String = Mid(rec.EmailAddress, InStr(rec.EmailAddress, "@") + 1)
+                                  Return sWords.Exists(Function(w) InStr(rec.EmailAddress, w, CompareMethod.Text) > 0) _
+                                      Or sDomains.Exists(Function(d) String.Equals(sDomain, d, StringComparison.OrdinalIgnoreCase) _
+                                                           Or sDomain.EndsWith("." & d, StringComparison.OrdinalIgnoreCase))
+                                End Function)
+    End Sub
+
+    ''' <summary>
+    ''' Reads the settings and the message, then starts the worker threads that send to the session
+    ''' list; Timer1 follows them.
+    ''' </summary>
+    Private Sub StartDirectSendEmail()
+      SendMode = CInt(GetSetting("EasyEmailSender", "Settings", "SendingMethod", "0"))
+      UseTestMode = CBool(GetSetting("EasyEmailSender", "Settings", "TestMode", "False")) And SendMode = SendingMode.DIRECT_SEND
+      Charset = CShort(GetSetting("EasyEmailSender", "Settings", "Charset", "27"))
+      ServerAddress = GetSetting("EasyEmailSender", "Settings", "Server", "")
+      PortNumber = CInt(GetSetting("EasyEmailSender", "Settings", "Port", "25"))
+      UseAuthentication = CBool(GetSetting("EasyEmailSender", "Settings", "SmtpAuth", "False"))
+      UserName = GetSetting("EasyEmailSender", "Settings", "Username", "")
+      Password = GetSetting("EasyEmailSender", "Settings", "Password", "")
+      UseSSL = CBool(GetSetting("EasyEmailSender", "Settings", "UseSSLConnection", "False"))
+      Threads = CInt(GetSetting("EasyEmailSender", "Settings", "Threads", "50"))
+      DnsServer = GetDnsServer()
+      DnsTo = GetDnsTOSetting()
+      SmtpTo = GetSmtpTOSetting()
+      Helo = System.Net.Dns.GetHostName()
+
+      FromEmail = fMessage.txtFromAddress.Text
+      FromName = fMessage.txtFromName.Text
+      Subject = fMessage.txtSubject.Text
+      TextBody = fMessage.TextEditor1.txtTextMessage.Text
+      HtmlBody = fMessage.GetHtml
+      UsePriority = True
+      Select Case fMessage.cboMessagePriority.SelectedIndex
+        Case 1
+          MessagePriority = EASendMail.MailPriority.Low
+        Case 2
+          MessagePriority = EASendMail.MailPriority.High
+        Case 3
+          UsePriority = False
+        Case Else
+          MessagePriority = EASendMail.MailPriority.Normal
+      End Select
+      Attachments.Clear()
+      For Each lstItem As ListViewItem In fMessage.lvAttachments.Items
+        Attachments.Add(lstItem.Text)
+      Next
+
+      If TempAddressFile.Count = 0 Then
+        Timer1.Enabled = False
+        MsgBox("No recipients are left to send to after the remove and exclude lists!", MsgBoxStyle.Exclamation)
+        Exit Sub
+      End If
+
+      If gbRegStatus = False And TempAddressFile.Count > 25 Then
+        TempAddressFile.RemoveRange(25, TempAddressFile.Count - 25)
+        MsgBox("The FREE version sends to the first 25 recipients only. Please register for the full version.", MsgBoxStyle.Information)
+      End If
+
+      m_ntotal = TempAddressFile.Count
+      m_nsent = 0
+      m_nsuccess = 0
+      m_nfailure = 0
+      m_bcancel = False
+      CheckIndex = 0
+      If SendMode = SendingMode.SMTP_RELAY Then Threads = 1
+      Threads = Math.Max(1, Math.Min(Threads, TempAddressFile.Count))
+
+      cmdSendMail.Text = "Cancel"
+      txtTotalEmails.Text = m_ntotal.ToString
+      txtSentEmails.Text = "0"
+      txtUndeliverableEmails.Text = "0"
+      ProgressBarControl1.Properties.Maximum = CInt(m_ntotal)
+      ProgressBarControl1.Position = 0
+      lvSendStatus.Items.Clear()
+      ConnectionStatus.Clear()
+
+      For i As Integer = 0 To Threads - 1
+        Dim lstItem As New ListViewItem("Thread " & (i + 1).ToString, 9)
+        lstItem.SubItems.Add("Starting")
+        lstItem.SubItems.Add("0")
+        lstItem.SubItems.Add("0")
+        lvSendStatus.Items.Add(lstItem)
+        ConnectionStatus.Add("Running")
+      Next
+      For i As Integer = 0 To Threads - 1
+        Dim worker As New Threading.Thread(AddressOf SendWorker)
+        worker.IsBackground = True
+        worker.Start(i)
+      Next
+    End Sub
+
+    ''' <summary>
+    ''' One sending thread: takes the next recipient until the list is done or m_bcancel is set.
+    ''' </summary>
+    Private Sub SendWorker(ByVal oThreadIndex As Object)
+      Dim ThreadIndex As Integer = CInt(oThreadIndex)
+      Dim nSent, nFailed As Integer
+      Dim rec As EmailRecord
+
+      Do While Not m_bcancel
+        SyncLock TempAddressFile
+          If CheckIndex >= TempAddressFile.Count Then Exit Do
+          rec = TempAddressFile(CInt(CheckIndex))
+          CheckIndex += 1
+        End SyncLock
+
+        BeginInvoke(New SetConnectionStatusColumnTextDelegate(AddressOf SetConnectionStatusColumnText), ThreadIndex, "Sending to " & rec.EmailAddress)
+        SendOneEmail(rec, ThreadIndex)
+
+        SyncLock TempAddressFile
+          m_nsent += 1
+          If rec.ValidAddress Then m_nsuccess += 1 Else m_nfailure += 1
+        End SyncLock
+        If rec.ValidAddress Then
+          nSent += 1
+          BeginInvoke(New SetSentOkColumnTextDelegate(AddressOf SetSentOkColumnText), ThreadIndex, nSent.ToString)
+        Else
+          nFailed += 1
+          BeginInvoke(New SetSendFailedColumnTextDelegate(AddressOf SetSendFailedColumnText), ThreadIndex, nFailed.ToString)
+        End If
+        BeginInvoke(New SetProgressBarValueDelegate(AddressOf SetProgressBarValue), CInt(m_nsent))
+      Loop
+
+      BeginInvoke(New SetConnectionStatusColumnTextDelegate(AddressOf SetConnectionStatusColumnText), ThreadIndex, If(m_bcancel, "Cancelled", "Finished"))
+      SyncLock ConnectionStatus
+        ConnectionStatus(ThreadIndex) = "Finished"
+      End SyncLock
+    End Sub
+
+    ''' <summary>
+    ''' Sends to, or in test mode only checks, one recipient and records the outcome in rec.
+    ''' </summary>
+    Private Sub SendOneEmail(ByVal rec As EmailRecord, ByVal ThreadIndex As Integer)
+      Dim smtp As New EASendMail.SmtpClient
+      Dim server As New EASendMail.SmtpServer
+      Dim mail As New EASendMail.SmtpMail
+      Dim sTranscript As String = ""
+
+      mail.From = FromEmail
+      mail.FromName = FromName
+      mail.To = rec.EmailAddress
+      mail.Subject = Subject
+      mail.TextBody = TextBody
+      mail.HtmlBody = HtmlBody
+      mail.Charset = m_arCharset(Charset, 1)
+      If UsePriority Then mail.Priority = MessagePriority
+      mail.Attachments.AddRange(Attachments)
+      server.Timeout = SmtpTo
+      server.HeloDomain = Helo
+
+      Try
+        If SendMode = SendingMode.SMTP_RELAY Then
+          server.Server = ServerAddress
+          server.Port = PortNumber
+          server.UseSSL = UseSSL
+          If UseAuthentication Then
+            server.User = UserName
+            server.Password = Password
+          End If
+          rec.MxServer = ServerAddress
+          smtp.SendMail(server, mail)
+          rec.ValidAddress = True
+          rec.Comments = "Sent through " & ServerAddress
+          rec.SessionLog = "Message accepted by " & ServerAddress & ":" & PortNumber
+        Else
+          Dim sDomain As String = Mid(rec.EmailAddress, InStr(rec.EmailAddress, "@") + 1)
+          Dim Dns As New DnsQuery
+          Dim sMxHosts() As String = Dns.GetMXRecords(sDomain, DnsServer, DnsTo)
+          rec.Comments = "No MX record found for " & sDomain
+          For Each sMx As String In sMxHosts
+            server.Server = sMx
+            rec.MxServer = sMx
+            Try
+              If UseTestMode Then
+                rec.ValidAddress = smtp.TestRecipient(server, mail, sTranscript)
+                rec.SessionLog &= sTranscript
+                rec.Comments = If(rec.ValidAddress, "Recipient accepted (test mode, nothing sent)", "Recipient refused by " & sMx)
+              Else
+                smtp.SendMail(server, mail)
+                rec.ValidAddress = True
+                rec.Comments = "Delivered to " & sMx
+                rec.SessionLog &= "Message accepted by " & sMx & ":25"
+              End If
+              Exit For
+            Catch ex As System.Net.Mail.SmtpFailedRecipientException
+              rec.Comments = "Recipient refused by " & sMx
+              rec.SessionLog &= ex.Message
+              Exit For
+            Catch ex As Exception
+              rec.Comments = "Delivery failed: " & ex.Message
+              rec.SessionLog &= sMx & ": " & ex.Message & vbCrLf
+            End Try
+          Next
+        End If
+      Catch ex As Exception
+        rec.ValidAddress = False
+        rec.Comments = "Delivery failed: " & ex.Message
+        rec.SessionLog &= ex.Message
+      End Try
+
+      rec.TimeFinished = Now.ToString
+      rec.ThreadIndex = ThreadIndex
+      rec.Finished = True
+    End Sub
+
+    Private Sub SetConnectionStatusColumnText(ByVal ListIndex As Integer, ByVal Message As String)
+      lvSendStatus.Items(ListIndex).SubItems(1).Text = Message
+    End Sub
+
+    Private Sub SetSentOkColumnText(ByVal ListIndex As Integer, ByVal Message As String)
+      lvSendStatus.Items(ListIndex).SubItems(2).Text = Message
+    End Sub
+
+    Private Sub SetSendFailedColumnText(ByVal ListIndex As Integer, ByVal Message As String)
+      lvSendStatus.Items(ListIndex).SubItems(3).Text = Message
+    End Sub
+
+    Private Sub SetProgressBarValue(ByVal val As Integer)
+      ProgressBarControl1.Position = val
+    End Sub
+
+    ''' <summary>
+    ''' Shows the counts while the workers run; once all have ended, records the job in
+    ''' lvCompletedTasks and puts the send page back at rest.
+    ''' </summary>
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+      txtTotalEmails.Text = m_ntotal.ToString
+      txtSentEmails.Text = m_nsuccess.ToString
+      txtUndeliverableEmails.Text = m_nfailure.ToString
+      ProgressBarControl1.Position = CInt(m_nsent)
+
+      SyncLock ConnectionStatus
+        If ConnectionStatus.Count = 0 Or ConnectionStatus.Contains("Running") Then Exit Sub
+      End SyncLock
+
+      Timer1.Enabled = False
+      Dim lstItem As New ListViewItem(If(UseTestMode, "Test ", "Send ") & m_ntotal & " emails, " & Now.ToString, 7)
+      If m_bcancel Then
+        lstItem.SubItems.Add("Cancelled: " & m_nsuccess & " sent, " & m_nfailure & " failed")
+      Else
+        lstItem.SubItems.Add("Completed: " & m_nsuccess & " sent, " & m_nfailure & " failed")
+      End If
+      lvCompletedTasks.Items.Add(lstItem)
+      ConnectionStatus.Clear()
+      ResetForm()
+    End Sub
+
+    ''' <summary>
+    ''' Puts the send page back at rest for the next run.
+    ''' </summary>
+    Private Sub ResetForm()
+      cmdSendMail.Text = "Send Mail"
+      cmdSendMail.Enabled = True
+      m_bcancel = False
+    End Sub
+
+    ''' <summary>
+    ''' Writes the session log to a .csv file the user picks, showing the export's progress.
+    ''' </summary>
+    Private Sub ExportSessionLog()
+      If TempAddressFile.Count = 0 Then
+        MsgBox("No log data to export!" & vbTab, MsgBoxStyle.Information)
+        Exit Sub
+      End If
+
+      SaveFileDialog1.Title = "Export Session Log"
+      SaveFileDialog1.Filter = "Comma Separated|*.csv"
+      SaveFileDialog1.FileName = "Session Log " & GetFileTimeStamp() & ".csv"
+      If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
+
+      fProgress = New frmProgress
+      fProgress.Total = TempAddressFile.Count
+      fProgress.Show()
+      Call ExportCurrentSessionLogToExcel(SaveFileDialog1.FileName)
+      fProgress.Close()
+      fProgress = Nothing
     End Sub
 
 #End Region

@@ -1,0 +1,3 @@
+Public Class frmAboutUs
+    Inherits Form
+End Class

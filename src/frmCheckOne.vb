@@ -1,0 +1,3 @@
+Public Class frmCheckOne
+    Inherits Form
+End Class

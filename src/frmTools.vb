@@ -1,0 +1,3 @@
+Public Class frmTools
+    Inherits Form
+End Class
