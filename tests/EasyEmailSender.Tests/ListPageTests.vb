@@ -51,4 +51,134 @@ Public Class ListPageTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub RemoveListPageTakesTypedAddressesAndFiles()
+        UI.Run(Sub()
+                   ResetSettings()
+                   SaveSetting("EasyEmailSender", "Settings", "ShowTips", "False")
+                   Dim list = TempFile("optout.txt", "gone@example.com", "junk", "left@example.com")
+                   Dim f = StartWizard()
+                   Reply(Type("ann@example.com"), Type("stop@example.com"), Type(""), Click(), PickFiles(list), Click("Load List"))
+                   f.cmdAddIndividualAddress.PerformClick()
+                   f.cmdNext.PerformClick()
+                   f.cmdAddToDontSendIndList.PerformClick()
+                   f.cmdAddToDontSendIndList.PerformClick()
+                   f.cmdAddToDontSendList.PerformClick()
+                   Assert.Equal("stop@example.com", f.lvDontSendIndAddresses.Items.Cast(Of ListViewItem).Single().Text)
+                   Assert.Contains("Please enter an email address!", Messages)
+                   Dim row = f.lvDontSendAddressFiles.Items.Cast(Of ListViewItem).Single()
+                   Assert.Equal({list, "One Address Per Line", "2"}, row.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text).ToArray())
+
+                   f.cmdRemoveFromDontSendIndList.PerformClick()
+                   Assert.Single(f.lvDontSendIndAddresses.Items)
+                   row.Selected = True
+                   f.cmdRemoveFromDontSendList.PerformClick()
+                   Assert.Empty(f.lvDontSendAddressFiles.Items)
+                   f.Hide()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ExcludeListsAreKeptForTheNextStart()
+        UI.Run(Sub()
+                   ResetSettings()
+                   SaveSetting("EasyEmailSender", "Settings", "ShowTips", "False")
+                   Dim f = StartWizard()
+                   Reply(Type("ann@example.com"), Type("casino"), Type("free money"), Type(""), Click(), Type("spam.test"), Type(".ru"))
+                   f.cmdAddIndividualAddress.PerformClick()
+                   f.cmdNext.PerformClick()
+                   f.cmdNext.PerformClick()
+                   For i = 1 To 3
+                       f.cmdAddWord.PerformClick()
+                   Next
+                   f.cmdAddDomain.PerformClick()
+                   f.cmdAddDomain.PerformClick()
+                   Assert.Contains("Please enter a word or phrase!", Messages)
+                   f.lvWordExcludeList.Items(0).Selected = True
+                   f.cmdRemoveWord.PerformClick()
+                   f.Hide()
+
+                   Dim restarted = StartWizard()
+                   Assert.Equal({"free money"}, restarted.lvWordExcludeList.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray())
+                   Assert.Equal({"spam.test", ".ru"}, restarted.lvDomainExludeList.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray())
+                   Assert.True(restarted.cmdRemoveWord.Enabled)
+                   restarted.Hide()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub NextAndBackWalkThePagesAndTheMessageForm()
+        UI.Run(Sub()
+                   ResetSettings()
+                   SaveSetting("EasyEmailSender", "Settings", "ShowTips", "False")
+                   Dim f = StartWizard()
+                   f.cmdNext.PerformClick()
+                   Assert.Contains(Messages, Function(m) m.StartsWith("The recipient list is emply"))
+                   Assert.Equal(0, f.XtraTabControl1.SelectedTabPageIndex)
+
+                   Reply(Type("ann@example.com"))
+                   f.cmdAddIndividualAddress.PerformClick()
+                   f.cmdNext.PerformClick()
+                   f.cmdNext.PerformClick()
+                   Assert.Equal(2, f.XtraTabControl1.SelectedTabPageIndex)
+                   f.cmdBack.PerformClick()
+                   Assert.Equal(1, f.XtraTabControl1.SelectedTabPageIndex)
+                   f.cmdNext.PerformClick()
+                   f.cmdNext.PerformClick()
+                   Assert.False(f.Visible)
+                   Assert.True(fMessage.Visible)
+
+                   fMessage.barDockControlTop.Controls.OfType(Of Button).Single(Function(b) b.Text = "Previous").PerformClick()
+                   Assert.True(f.Visible)
+                   Assert.Equal(2, f.XtraTabControl1.SelectedTabPageIndex)
+                   f.cmdBack.PerformClick()
+                   f.cmdBack.PerformClick()
+                   Assert.Equal(0, f.XtraTabControl1.SelectedTabPageIndex)
+                   Assert.False(f.cmdBack.Enabled)
+                   f.Hide()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub MenuButtonsOpenTheirMenus()
+        UI.Run(Sub()
+                   ResetSettings()
+                   SaveSetting("EasyEmailSender", "Settings", "ShowTips", "False")
+                   Dim f = StartWizard()
+                   For Each pair In {Tuple.Create(f.cmdHelp, f.ContextMenuStripHelp), Tuple.Create(f.cmdTools, f.ContextMenuStripTools),
+                                     Tuple.Create(f.cmdSettings, f.ContextMenuStripSettings), Tuple.Create(f.cmdLogs, f.ContextMenuStripLogs)}
+                       pair.Item1.PerformClick()
+                       Pump(100)
+                       Assert.True(pair.Item2.Visible, pair.Item1.Text)
+                       pair.Item2.Close()
+                   Next
+                   f.Hide()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TipsWindowWalksTheFiveTips()
+        UI.Run(Sub()
+                   ResetSettings()
+                   SaveSetting("EasyEmailSender", "Settings", "ShowTips", "False")
+                   Dim f = StartWizard()
+                   f.TipsToolStripMenuItem.PerformClick()
+                   Dim tips = Application.OpenForms.OfType(Of frmTips).Single()
+                   ' Mono's WebBrowser has no HTML engine and shows nothing: read the tip it was sent to.
+                   Dim index = GetType(frmTips).GetField("CurrentTipIndex", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                   Dim files = CType(GetType(frmTips).GetField("TipFiles", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(tips), ArrayList)
+                   Dim shown = Function() Path.GetFileName(CStr(files(CInt(index.GetValue(tips)))))
+                   Assert.Equal("Tip1.html", shown())
+                   Assert.True(File.Exists(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Tip5.html")))
+                   tips.cmdPreviousTip.PerformClick()
+                   Assert.Equal("Tip5.html", shown())
+                   tips.cmdNext.PerformClick()
+                   tips.cmdNext.PerformClick()
+                   Assert.Equal("Tip2.html", shown())
+                   tips.Hide()
+                   tips.Dispose()
+                   f.Hide()
+               End Sub)
+    End Sub
+
 End Class

@@ -16,6 +16,7 @@ Public Module UI
     Private ReadOnly Work As New BlockingCollection(Of Action)
     Private ReadOnly Seen As New HashSet(Of Form)
     Private Watcher As System.Windows.Forms.Timer
+    Private ReplyFailure As Exception
 
     Sub New()
         Dim t As New Thread(Sub()
@@ -35,12 +36,14 @@ Public Module UI
                          Try
                              Messages.Clear()
                              Replies.Clear()
+                             ReplyFailure = Nothing
                              If Watcher Is Nothing Then
                                  Watcher = New System.Windows.Forms.Timer With {.Interval = 50}
                                  AddHandler Watcher.Tick, AddressOf Answer
                              End If
                              Watcher.Start()
                              body()
+                             If ReplyFailure IsNot Nothing Then failure = ReplyFailure
                          Catch ex As Exception
                              failure = ex
                          Finally
@@ -68,7 +71,14 @@ Public Module UI
             If text IsNot Nothing Then Messages.Add(text)
             Dim action As Action(Of Form) = If(Replies.Count > 0, Replies.Dequeue(), If(text IsNot Nothing, Click(), CType(Sub(d) d.Close(), Action(Of Form))))
             ' Run after the tick returns, so a dialog that the reply opens is answered too.
-            f.BeginInvoke(action, f)
+            f.BeginInvoke(New Action(Sub()
+                                         Try
+                                             action(f)
+                                         Catch ex As Exception
+                                             If ReplyFailure Is Nothing Then ReplyFailure = ex
+                                             f.Close()
+                                         End Try
+                                     End Sub))
         Next
     End Sub
 
@@ -156,9 +166,18 @@ Public Module UI
         f.DefaultLookAndFeel1.LookAndFeel.SetSkinStyle(GetSetting("EasyEmailSender", "Settings", "Theme", "Carmel"))
         CheckRegistration()
         f.Show()
-        Pump()
+        Activate(f)
         Return f
     End Function
+
+    ''' <summary>
+    ''' Raises the form's Activated event, as a window manager does when the form gets the focus
+    ''' (Xvfb runs none).
+    ''' </summary>
+    Public Sub Activate(ByVal f As Form)
+        GetType(Form).GetMethod("OnActivated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {EventArgs.Empty})
+        Pump()
+    End Sub
 
     ''' <summary>A new file with these lines in a fresh folder.</summary>
     Public Function TempFile(ByVal name As String, ByVal ParamArray lines() As String) As String
