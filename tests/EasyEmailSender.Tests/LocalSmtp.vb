@@ -15,6 +15,8 @@ Public Class LocalSmtp
     Public ReadOnly Logins As New List(Of String)
     Public ReadOnly Refused As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
     Public ReadOnly Commands As New List(Of String)
+    ''' <summary>Milliseconds the server waits before it answers a message.</summary>
+    Public Delay As Integer
     Private ReadOnly Listener As New TcpListener(IPAddress.Loopback, 25)
 
     Public Sub New()
@@ -97,6 +99,7 @@ Public Class LocalSmtp
                             SyncLock Messages
                                 Messages.Add(text.ToString())
                             End SyncLock
+                            Thread.Sleep(Delay)
                             writer.WriteLine("250 Queued")
                         Case "QUIT"
                             writer.WriteLine("221 Bye")

@@ -64,6 +64,8 @@ Public Module UI
     End Sub
 
     Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
+        ' A hidden dialog may be shown again (Mono keeps one window per file dialog): a new dialog then.
+        Seen.RemoveWhere(Function(d) Not d.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
             If Not f.Visible OrElse Not f.Modal OrElse Seen.Contains(f) Then Continue For
             Seen.Add(f)
