@@ -3,7 +3,7 @@ Imports Easy_Email_Sender
 Public Class SendTests
 
     ''' <summary>Settings for direct send through the local DNS (dnsmasq on 127.0.0.1) and SMTP servers.</summary>
-    Private Shared Sub UseLocalServers()
+    Friend Shared Sub UseLocalServers()
         ResetSettings()
         SaveSetting("EasyEmailSender", "Settings", "ShowTips", "False")
         SaveSetting("EasyEmailSender", "Settings", "AutoDetect", "no")
@@ -16,7 +16,7 @@ Public Class SendTests
     ''' Walks the wizard as a user does: typed recipients, remove-list addresses, excluded domains,
     ''' then the message form, and stops on the send page.
     ''' </summary>
-    Private Shared Function ReachSendPage(ByVal recipients() As String, Optional ByVal removed() As String = Nothing,
+    Friend Shared Function ReachSendPage(ByVal recipients() As String, Optional ByVal removed() As String = Nothing,
                                           Optional ByVal excluded() As String = Nothing, Optional ByVal attachment As String = Nothing,
                                           Optional ByVal recipientFile As String = Nothing) As frmEmailWizard
         Dim f = StartWizard()
@@ -61,7 +61,7 @@ Public Class SendTests
         Return fMessage.barDockControlTop.Controls.OfType(Of Button).Single(Function(b) b.Text = caption)
     End Function
 
-    Private Shared Sub SendAndWait(ByVal f As frmEmailWizard)
+    Friend Shared Sub SendAndWait(ByVal f As frmEmailWizard)
         Dim jobs = f.lvCompletedTasks.Items.Count
         f.cmdSendMail.PerformClick()
         WaitFor(Function() f.lvCompletedTasks.Items.Count > jobs, 60)

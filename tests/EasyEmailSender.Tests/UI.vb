@@ -132,6 +132,22 @@ Public Module UI
         Return Sub(f) action(CType(f, T))
     End Function
 
+    ''' <summary>
+    ''' Handles the next dialog as a form of type T once ready(form) holds, polling on a timer, so
+    ''' that a dialog the form opens first (in its Shown handler) is answered before.
+    ''' </summary>
+    Public Function [When](Of T As Form)(ByVal ready As Func(Of T, Boolean), ByVal action As Action(Of T)) As Action(Of Form)
+        Return Sub(f)
+                   Dim poll As New System.Windows.Forms.Timer With {.Interval = 50}
+                   AddHandler poll.Tick, Sub()
+                                             If Not ready(CType(f, T)) Then Exit Sub
+                                             poll.Stop()
+                                             action(CType(f, T))
+                                         End Sub
+                   poll.Start()
+               End Sub
+    End Function
+
     ''' <summary>Pumps the UI thread's messages until done() holds, failing after seconds.</summary>
     Public Sub WaitFor(ByVal done As Func(Of Boolean), Optional ByVal seconds As Integer = 30)
         Dim limit As Date = Now.AddSeconds(seconds)
