@@ -896,6 +896,17 @@ Partial Public Class frmEmailWizard
     End Sub
 
     ''' <summary>
+    ''' Asks for a word or domain and adds it to the exclusion list lv; False when the answer was empty.
+    ''' </summary>
+    Private Function AddExcludeEntry(ByVal lv As ListView, ByVal cmdRemove As Control, ByVal sPrompt As String, ByVal sTitle As String, ByVal sEmptyMessage As String) As Boolean
+        Dim sEntry As String = AskForEntry(sPrompt, sTitle, sEmptyMessage)
+        If sEntry = "" Then Return False
+        lv.Items.Add(sEntry, 12)
+        cmdRemove.Enabled = True
+        Return True
+    End Function
+
+    ''' <summary>
     ''' Removes the selected rows of lv (nothing when none is selected) and leaves cmdRemove enabled
     ''' only while rows remain.
     ''' </summary>
@@ -956,11 +967,7 @@ Partial Public Class frmEmailWizard
     End Sub
 
     Private Sub cmdAddWord_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddWord.Click
-        Dim sWord As String = AskForEntry("Enter the word or phrase to exclude:", "Add Word / Phrase", "Please enter a word or phrase!")
-        If sWord = "" Then Exit Sub
-        lvWordExcludeList.Items.Add(sWord, 12)
-        cmdRemoveWord.Enabled = True
-        SaveRemoveWordsList()
+        If AddExcludeEntry(lvWordExcludeList, cmdRemoveWord, "Enter the word or phrase to exclude:", "Add Word / Phrase", "Please enter a word or phrase!") Then SaveRemoveWordsList()
     End Sub
 
     Private Sub cmdRemoveWord_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRemoveWord.Click
@@ -969,11 +976,7 @@ Partial Public Class frmEmailWizard
     End Sub
 
     Private Sub cmdAddDomain_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddDomain.Click
-        Dim sDomain As String = AskForEntry("Enter the domain or top level domain to exclude:", "Add Domain", "Please enter a domain!")
-        If sDomain = "" Then Exit Sub
-        lvDomainExludeList.Items.Add(sDomain, 12)
-        cmdRemoveDomain.Enabled = True
-        SaveDomainList()
+        If AddExcludeEntry(lvDomainExludeList, cmdRemoveDomain, "Enter the domain or top level domain to exclude:", "Add Domain", "Please enter a domain!") Then SaveDomainList()
     End Sub
 
     Private Sub cmdRemoveDomain_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRemoveDomain.Click
