@@ -61,8 +61,12 @@ Public Module UI
     End Sub
 
     Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
+        ' A form just shown (a dialog's form may be shown again) is activated first and answered on
+        ' a later tick, as a user would.
+        Dim fresh As List(Of Form) = ActivateNewForms()
+        Seen.ExceptWith(fresh)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-            If Not f.Visible OrElse Not f.Modal OrElse Seen.Contains(f) Then Continue For
+            If Not f.Visible OrElse Not f.Modal OrElse Seen.Contains(f) OrElse fresh.Contains(f) Then Continue For
             Seen.Add(f)
             Dim text As String = MessageText(f)
             If text IsNot Nothing Then Messages.Add(text)
