@@ -122,9 +122,7 @@ Public Class frmSettings
         ' Both timeouts are saved from the Text of their spin boxes, so they come back as the same
         ' number strings that LoadSettings assigns to Text.
         SaveSetting("EasyEmailSender", "Settings", "TimeOut", TimeOutSetting.Text)
-        ' "SmtpTO" here and "SmtpTo" in LoadSettings name the same value, because registry value
-        ' names ignore case.
-        SaveSetting("EasyEmailSender", "Settings", "SmtpTO", SmtpTimeOut.Text)
+        SaveSetting("EasyEmailSender", "Settings", "SmtpTo", SmtpTimeOut.Text)
         ' Threads is written only for direct send. In relay mode the spin box is forced to 1, so
         ' skipping the write keeps the last direct-send count, which the sending-method handler
         ' reloads.
