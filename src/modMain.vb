@@ -89,6 +89,7 @@ Module modMain
             GetEmailFromMailListRecord = sRecord
         ElseIf Left(sRecord, 1) = "<" And Right(sRecord, 1) = ">" Then
             GetEmailFromMailListRecord = Mid(sRecord, 2, Len(sRecord) - 2)
+            If IsEMailAddress(GetEmailFromMailListRecord, "") Then Exit Function
         ElseIf sRecord Like "*<*@*>" Then
             tpEmail = Split(Replace(sRecord, ">", "", 1, _
             Len(sRecord), vbTextCompare), "<", _
