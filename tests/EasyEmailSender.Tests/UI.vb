@@ -184,18 +184,9 @@ Public Module UI
         f.DefaultLookAndFeel1.LookAndFeel.SetSkinStyle(GetSetting("EasyEmailSender", "Settings", "Theme", "Carmel"))
         CheckRegistration()
         f.Show()
-        Activate(f)
+        Pump()
         Return f
     End Function
-
-    ''' <summary>
-    ''' Raises the form's Activated event, as a window manager does when the form gets the focus
-    ''' (Xvfb runs none).
-    ''' </summary>
-    Public Sub Activate(ByVal f As Form)
-        GetType(Form).GetMethod("OnActivated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {EventArgs.Empty})
-        Pump()
-    End Sub
 
     ''' <summary>A new file with these lines in a fresh folder.</summary>
     Public Function TempFile(ByVal name As String, ByVal ParamArray lines() As String) As String
