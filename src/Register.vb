@@ -121,7 +121,7 @@ Public Class Register
     Private Sub cmdGetKey_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGetKey.Click
         On Error Resume Next
         ' This opens the purchase page with the default handler, and any failure is ignored.
-        Process.Start("http://shop.example/purchase.aspx")
+        OpenWithSystemHandler("http://shop.example/purchase.aspx")
     End Sub
 
     'When register button is click, call register method

@@ -169,20 +169,20 @@ Partial Public Class frmEmailWizard
 
 
     ''' <summary>
-    ''' Process.Start hands the address to the system's default handler. Any failure is ignored by
+    ''' OpenWithSystemHandler hands the address to the system's default handler. Any failure is ignored by
     ''' On Error Resume Next.
     ''' </summary>
     Private Sub OrderingInformationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OrderingInformationToolStripMenuItem.Click
         On Error Resume Next
 
-        Process.Start("http://www.vendor.example/purchase.aspx")
+        OpenWithSystemHandler("http://www.vendor.example/purchase.aspx")
 
     End Sub
 
     Private Sub ZaltaRioHomePagteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZaltaRioHomePagteToolStripMenuItem.Click
         On Error Resume Next
 
-        Process.Start("http://www.vendor.example/VisitWebsite.aspx")
+        OpenWithSystemHandler("http://www.vendor.example/VisitWebsite.aspx")
 
     End Sub
 

@@ -241,12 +241,8 @@ Public Class frmMessage
             ' content.
             sw.Close()
 
-            'open file in the default browser (Mono cannot shell-open a document: xdg-open does)
-            If Environment.OSVersion.Platform = PlatformID.Unix Then
-                Process.Start("xdg-open", """" & Path.Combine(fname, "temp.htm") & """")
-            Else
-                Process.Start(fname & "\temp.htm")
-            End If
+            'open file in the default browser
+            OpenWithSystemHandler(fname & "\temp.htm")
         Catch ex As Exception
             'do nothing
         End Try

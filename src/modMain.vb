@@ -291,6 +291,18 @@ ErrorHandle:
     End Function
 
     ''' <summary>
+    ''' Opens a document or a web address with the system's handler. Mono cannot shell-open one
+    ''' itself, so on Unix xdg-open does.
+    ''' </summary>
+    Public Sub OpenWithSystemHandler(ByVal sTarget As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", """" & sTarget.Replace("\", "/") & """")
+        Else
+            Process.Start(sTarget)
+        End If
+    End Sub
+
+    ''' <summary>
     ''' Returns 0 when the file is missing, and also when reading throws, because the Catch leaves
     ''' the return value at its default.
     ''' </summary>

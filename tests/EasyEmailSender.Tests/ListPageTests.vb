@@ -157,6 +157,18 @@ Public Class ListPageTests
     End Sub
 
     <Fact>
+    Public Sub OrderingAndHomePageOpenInTheSystemBrowser()
+        UI.Run(Sub()
+                   ResetSettings()
+                   SaveSetting("EasyEmailSender", "Settings", "ShowTips", "False")
+                   Dim f = StartWizard()
+                   Assert.Equal("http://www.vendor.example/purchase.aspx", OpenedBySystemHandler(Sub() f.OrderingInformationToolStripMenuItem.PerformClick()))
+                   Assert.Equal("http://www.vendor.example/VisitWebsite.aspx", OpenedBySystemHandler(Sub() f.ZaltaRioHomePagteToolStripMenuItem.PerformClick()))
+                   f.Hide()
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TipsWindowWalksTheFiveTips()
         UI.Run(Sub()
                    ResetSettings()

@@ -125,25 +125,15 @@ Public Class MessageFormTests
 
     <Fact>
     Public Sub PreviewWritesTempHtmAndHandsItToTheSystemHandler()
-        Dim handler As String = TempFile("xdg-open", "#!/bin/sh", "printf %s ""$1"" > ""$0.opened""")
-        Process.Start("chmod", "+x """ & handler & """").WaitForExit()
-        Dim path As String = Environment.GetEnvironmentVariable("PATH")
-        Environment.SetEnvironmentVariable("PATH", IO.Path.GetDirectoryName(handler) & ":" & path)
-        Try
-            UI.Run(Sub()
-                       Dim f = OnMessageForm()
-                       Dim page As String = IO.Path.Combine(Application.StartupPath, "temp.htm")
-                       File.Delete(page)
-                       fMessage.HtmlEditor1.HTMLSource = "<p>Preview me</p>"
-                       Toolbar("Preview")
-                       WaitFor(Function() File.Exists(handler & ".opened"), 10)
-                       Assert.Equal("<p>Preview me</p>", File.ReadAllText(page))
-                       WaitFor(Function() File.ReadAllText(handler & ".opened") = page, 5)
-                       Done(f)
-                   End Sub)
-        Finally
-            Environment.SetEnvironmentVariable("PATH", path)
-        End Try
+        UI.Run(Sub()
+                   Dim f = OnMessageForm()
+                   Dim page As String = IO.Path.Combine(Application.StartupPath, "temp.htm")
+                   File.Delete(page)
+                   fMessage.HtmlEditor1.HTMLSource = "<p>Preview me</p>"
+                   Assert.Equal(page, OpenedBySystemHandler(Sub() Toolbar("Preview")))
+                   Assert.Equal("<p>Preview me</p>", File.ReadAllText(page))
+                   Done(f)
+               End Sub)
     End Sub
 
 End Class

@@ -188,6 +188,27 @@ Public Module UI
         Return f
     End Function
 
+    ''' <summary>
+    ''' Runs body with a stand-in xdg-open first on PATH (the system's handler on Unix) and returns
+    ''' the target it was handed, "" when none.
+    ''' </summary>
+    Public Function OpenedBySystemHandler(ByVal body As Action) As String
+        Dim handler As String = TempFile("xdg-open", "#!/bin/sh", "printf %s ""$1"" > ""$0.opened""")
+        Process.Start("chmod", "+x """ & handler & """").WaitForExit()
+        Dim path As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", IO.Path.GetDirectoryName(handler) & ":" & path)
+        Try
+            body()
+            Dim limit As Date = Now.AddSeconds(10)
+            While Not File.Exists(handler & ".opened") AndAlso Now < limit
+                Pump(50)
+            End While
+            Return If(File.Exists(handler & ".opened"), File.ReadAllText(handler & ".opened"), "")
+        Finally
+            Environment.SetEnvironmentVariable("PATH", path)
+        End Try
+    End Function
+
     ''' <summary>A new file with these lines in a fresh folder.</summary>
     Public Function TempFile(ByVal name As String, ByVal ParamArray lines() As String) As String
         Dim folder As String = Path.Combine(Path.GetTempPath(), "ees-" & Guid.NewGuid().ToString("N"))
