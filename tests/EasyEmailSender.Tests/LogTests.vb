@@ -52,10 +52,10 @@ Public Class LogTests
 
                    Dim csv = TempFile("old.csv", "Email,Status", "a@example.org,VALID", "b@example.org,IN-VALID")
                    Dim picked As String() = Nothing
-                   Reply([When](Of frmCSV_Viewer)(Function(v) v.lvLog.Items.Count > 0, Sub(v)
-                                                                                          picked = Rows(v)
-                                                                                          v.Close()
-                                                                                      End Sub), PickFiles(csv))
+                   Reply(PickFiles(csv), [On](Of frmCSV_Viewer)(Sub(v)
+                                                                      picked = Rows(v)
+                                                                      v.Close()
+                                                                  End Sub))
                    f.LogViewerToolStripMenuItem.PerformClick()
                    Assert.Equal({"a@example.org,VALID", "b@example.org,IN-VALID"}, picked)
                    f.Hide()

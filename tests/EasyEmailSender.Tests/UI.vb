@@ -15,6 +15,7 @@ Public Module UI
     Public ReadOnly Replies As New Queue(Of Action(Of Form))
     Private ReadOnly Work As New BlockingCollection(Of Action)
     Private ReadOnly Seen As New HashSet(Of Form)
+    Private ReadOnly ShownAt As New Dictionary(Of Form, Date)
     Private Watcher As System.Windows.Forms.Timer
     Private ReplyFailure As Exception
 
@@ -68,6 +69,10 @@ Public Module UI
         Seen.RemoveWhere(Function(d) Not d.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
             If Not f.Visible OrElse Not f.Modal OrElse Seen.Contains(f) Then Continue For
+            ' Answered once the window manager has activated it, as a user would (2 s at most).
+            If Not ShownAt.ContainsKey(f) Then ShownAt(f) = Now
+            If Form.ActiveForm IsNot f AndAlso Now < ShownAt(f).AddSeconds(2) Then Continue For
+            ShownAt.Remove(f)
             Seen.Add(f)
             Dim text As String = MessageText(f)
             If text IsNot Nothing Then Messages.Add(text)
@@ -130,22 +135,6 @@ Public Module UI
     ''' <summary>Handles the next dialog as a form of type T.</summary>
     Public Function [On](Of T As Form)(ByVal action As Action(Of T)) As Action(Of Form)
         Return Sub(f) action(CType(f, T))
-    End Function
-
-    ''' <summary>
-    ''' Handles the next dialog as a form of type T once ready(form) holds, polling on a timer, so
-    ''' that a dialog the form opens first (in its Shown handler) is answered before.
-    ''' </summary>
-    Public Function [When](Of T As Form)(ByVal ready As Func(Of T, Boolean), ByVal action As Action(Of T)) As Action(Of Form)
-        Return Sub(f)
-                   Dim poll As New System.Windows.Forms.Timer With {.Interval = 50}
-                   AddHandler poll.Tick, Sub()
-                                             If Not ready(CType(f, T)) Then Exit Sub
-                                             poll.Stop()
-                                             action(CType(f, T))
-                                         End Sub
-                   poll.Start()
-               End Sub
     End Function
 
     ''' <summary>Pumps the UI thread's messages until done() holds, failing after seconds.</summary>
