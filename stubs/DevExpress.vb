@@ -48,7 +48,7 @@ Namespace Global.DevExpress.Utils
         Public Property HAlignment As HorzAlignment
     End Class
 
-    ''' <summary>Hands the font and horizontal text alignment on to the control it belongs to.</summary>
+    ''' <summary>Hands the font on to the control it belongs to.</summary>
     Public Class AppearanceObject
         Private ReadOnly m_Owner As ButtonBase
         Public ReadOnly Property Options As New AppearanceOptions
@@ -64,7 +64,6 @@ Namespace Global.DevExpress.Utils
             End Get
             Set(ByVal value As Font)
                 m_Owner.Font = value
-                If TextOptions.HAlignment = HorzAlignment.Near Then m_Owner.TextAlign = ContentAlignment.MiddleLeft
             End Set
         End Property
     End Class
