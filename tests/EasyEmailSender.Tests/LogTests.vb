@@ -66,7 +66,6 @@ Public Class LogTests
     Public Sub WithoutARunThereIsNoLogData()
         UI.Run(Sub()
                    ResetSettings()
-                   SaveSetting("EasyEmailSender", "Settings", "ShowTips", "False")
                    Dim f = StartWizard()
                    f.ToolStripMenuItemExportLog.PerformClick()
                    f.ViewSessionLogToolStripMenuItem.PerformClick()

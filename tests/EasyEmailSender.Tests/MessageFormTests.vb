@@ -6,7 +6,6 @@ Public Class MessageFormTests
     ''' <summary>Starts the wizard with one recipient and goes on with Next to the message form.</summary>
     Private Shared Function OnMessageForm() As frmEmailWizard
         ResetSettings()
-        SaveSetting("EasyEmailSender", "Settings", "ShowTips", "False")
         Dim f = StartWizard()
         Reply(Type("ann@example.com"))
         f.cmdAddIndividualAddress.PerformClick()

@@ -4,7 +4,6 @@ Public Class RegistrationTests
 
     Private Shared Function Started() As frmEmailWizard
         ResetSettings()
-        SaveSetting("EasyEmailSender", "Settings", "ShowTips", "False")
         Return StartWizard()
     End Function
 

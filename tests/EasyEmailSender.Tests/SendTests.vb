@@ -5,7 +5,6 @@ Public Class SendTests
     ''' <summary>Settings for direct send through the local DNS (dnsmasq on 127.0.0.1) and SMTP servers.</summary>
     Friend Shared Sub UseLocalServers()
         ResetSettings()
-        SaveSetting("EasyEmailSender", "Settings", "ShowTips", "False")
         SaveSetting("EasyEmailSender", "Settings", "AutoDetect", "no")
         SaveSetting("EasyEmailSender", "Settings", "AltDnsServer", "127.0.0.1")
         SaveSetting("EasyEmailSender", "Settings", "TimeOut", "2")

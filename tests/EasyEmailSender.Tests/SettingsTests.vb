@@ -5,7 +5,6 @@ Public Class SettingsTests
 
     Private Shared Function Started() As frmEmailWizard
         ResetSettings()
-        SaveSetting("EasyEmailSender", "Settings", "ShowTips", "False")
         Return StartWizard()
     End Function
 

@@ -5,7 +5,7 @@ Public Class StartTests
     <Fact>
     Public Sub StartsFreeVersionOnRecipientPageWithSavedSkinAndTips()
         UI.Run(Sub()
-                   ResetSettings()
+                   ResetSettings(showTips:=True)
                    SaveSetting("EasyEmailSender", "Settings", "Theme", "Black")
                    Dim f = StartWizard()
                    Assert.EndsWith("(FREE Version)", f.Text)

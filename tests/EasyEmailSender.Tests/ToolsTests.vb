@@ -9,7 +9,6 @@ Public Class ToolsTests
 
     Private Function Wizard() As frmEmailWizard
         ResetSettings()
-        SaveSetting("EasyEmailSender", "Settings", "ShowTips", "False")
         Return StartWizard()
     End Function
 

@@ -156,8 +156,11 @@ Public Module UI
         End While
     End Sub
 
-    ''' <summary>Forgets every saved setting of the program and its list files.</summary>
-    Public Sub ResetSettings()
+    ''' <summary>
+    ''' Forgets every saved setting of the program and its list files; the tips window stays shut
+    ''' at start unless showTips.
+    ''' </summary>
+    Public Sub ResetSettings(Optional ByVal showTips As Boolean = False)
         Try
             DeleteSetting("EasyEmailSender")
         Catch
@@ -165,6 +168,7 @@ Public Module UI
         For Each name As String In {"rwords.txt", "rdomains.txt", "tempemails.txt", "templog.txt"}
             File.Delete(Path.Combine(Application.StartupPath, name))
         Next
+        If Not showTips Then SaveSetting("EasyEmailSender", "Settings", "ShowTips", "False")
     End Sub
 
     ''' <summary>Starts the main form as Program.Main joins it: saved skin, registration check, shown.</summary>
