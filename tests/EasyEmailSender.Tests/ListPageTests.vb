@@ -123,7 +123,7 @@ Public Class ListPageTests
                    Assert.False(f.Visible)
                    Assert.True(fMessage.Visible)
 
-                   fMessage.barDockControlTop.Controls.OfType(Of Button).Single(Function(b) b.Text = "Previous").PerformClick()
+                   ClickToolbar("Previous")
                    Assert.True(f.Visible)
                    Assert.Equal(2, f.XtraTabControl1.SelectedTabPageIndex)
                    f.cmdBack.PerformClick()

@@ -27,11 +27,6 @@ Public Class MessageFormTests
         fMessage.TextEditor1.txtTextMessage.Text = text
     End Sub
 
-    Private Shared Sub Toolbar(ByVal caption As String)
-        fMessage.barDockControlTop.Controls.OfType(Of Button).Single(Function(b) b.Text = caption).PerformClick()
-        Pump()
-    End Sub
-
     Private Shared Sub Done(ByVal f As frmEmailWizard)
         fMessage.Hide()
         f.Hide()
@@ -41,14 +36,14 @@ Public Class MessageFormTests
     Public Sub BackReturnsToExcludePageAndNextShowsSendPage()
         UI.Run(Sub()
                    Dim f = OnMessageForm()
-                   Toolbar("Previous")
+                   ClickToolbar("Previous")
                    Assert.False(fMessage.Visible)
                    Assert.True(f.Visible)
                    Assert.Equal(2, f.XtraTabControl1.SelectedTabPageIndex)
 
                    f.cmdNext.PerformClick()
                    Pump()
-                   Toolbar("Next")
+                   ClickToolbar("Next")
                    Assert.Empty(Messages)
                    Assert.False(fMessage.Visible)
                    Assert.True(f.Visible)
@@ -69,7 +64,7 @@ Public Class MessageFormTests
                                     ({"ann@example.org", "Ann", "", "<p>Hi</p>", ""}),
                                     ({"ann@example.org", "Ann", "Hello", "", ""})}
                        Fill(bad(0), bad(1), bad(2), bad(3), bad(4))
-                       Toolbar("Next")
+                       ClickToolbar("Next")
                        Assert.True(fMessage.Visible)
                    Next
                    Assert.Equal({"This program won't let you send an email using the zaltario.biz domain!  Use your own valid email address.",
@@ -80,7 +75,7 @@ Public Class MessageFormTests
                                  "Message missing! An Html or Text message is required."}, Messages)
 
                    Fill("ann@example.org", "Ann", "Hello", "", "Plain text only")
-                   Toolbar("Next")
+                   ClickToolbar("Next")
                    Assert.Equal(3, f.XtraTabControl1.SelectedTabPageIndex)
                    Done(f)
                End Sub)
@@ -92,9 +87,9 @@ Public Class MessageFormTests
                    Dim f = OnMessageForm()
                    Dim a = TempFile("a.txt", "a"), b = TempFile("b.txt", "b")
                    Reply(PickFiles(a))
-                   Toolbar("Attach")
+                   ClickToolbar("Attach")
                    Reply(PickFiles(b))
-                   Toolbar("Attach")
+                   ClickToolbar("Attach")
                    Assert.Equal({a, b}, fMessage.lvAttachments.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
 
                    fMessage.lvAttachments.Items(0).Selected = True
@@ -110,11 +105,11 @@ Public Class MessageFormTests
                    Dim f = OnMessageForm()
                    fMessage.lvAttachments.Items.Add("/tmp/a.txt")
                    Reply(Click("No"))
-                   Toolbar("Clear")
+                   ClickToolbar("Clear")
                    Assert.Equal("ann@example.org|Ann|Hello|<p>Hello</p>|1", String.Join("|", fMessage.txtFromAddress.Text, fMessage.txtFromName.Text,
                                 fMessage.txtSubject.Text, fMessage.HtmlEditor1.HTMLSource, fMessage.lvAttachments.Items.Count))
                    Reply(Click("Yes"))
-                   Toolbar("Clear")
+                   ClickToolbar("Clear")
                    Assert.Equal("||||0", String.Join("|", fMessage.txtFromAddress.Text, fMessage.txtFromName.Text,
                                 fMessage.txtSubject.Text, fMessage.HtmlEditor1.HTMLSource, fMessage.lvAttachments.Items.Count))
                    Assert.Equal({"Are you sure you want to clear the contents of this message?", "Are you sure you want to clear the contents of this message?"}, Messages)
@@ -129,7 +124,7 @@ Public Class MessageFormTests
                    Dim page As String = IO.Path.Combine(Application.StartupPath, "temp.htm")
                    File.Delete(page)
                    fMessage.HtmlEditor1.HTMLSource = "<p>Preview me</p>"
-                   Assert.Equal(page, OpenedBySystemHandler(Sub() Toolbar("Preview")))
+                   Assert.Equal(page, OpenedBySystemHandler(Sub() ClickToolbar("Preview")))
                    Assert.Equal("<p>Preview me</p>", File.ReadAllText(page))
                    Done(f)
                End Sub)

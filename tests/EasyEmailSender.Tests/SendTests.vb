@@ -48,16 +48,12 @@ Public Class SendTests
         fMessage.lvAttachments.Items.Clear()
         If attachment IsNot Nothing Then
             Reply(PickFiles(attachment))
-            Toolbar("Attach").PerformClick()
+            ClickToolbar("Attach")
         End If
-        Toolbar("Next").PerformClick()
+        ClickToolbar("Next")
         Assert.True(f.Visible)
         Assert.Equal(3, f.XtraTabControl1.SelectedTabPageIndex)
         Return f
-    End Function
-
-    Private Shared Function Toolbar(ByVal caption As String) As Button
-        Return fMessage.barDockControlTop.Controls.OfType(Of Button).Single(Function(b) b.Text = caption)
     End Function
 
     Friend Shared Sub SendAndWait(ByVal f As frmEmailWizard)

@@ -202,6 +202,12 @@ Public Module UI
         End Try
     End Function
 
+    ''' <summary>Clicks the message form's toolbar button with this caption.</summary>
+    Public Sub ClickToolbar(ByVal caption As String)
+        fMessage.barDockControlTop.Controls.OfType(Of Button).Single(Function(b) b.Text = caption).PerformClick()
+        Pump()
+    End Sub
+
     ''' <summary>A new file with these lines in a fresh folder.</summary>
     Public Function TempFile(ByVal name As String, ByVal ParamArray lines() As String) As String
         Dim folder As String = Path.Combine(Path.GetTempPath(), "ees-" & Guid.NewGuid().ToString("N"))
