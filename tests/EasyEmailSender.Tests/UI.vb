@@ -16,6 +16,7 @@ Public Module UI
     Private ReadOnly Work As New BlockingCollection(Of Action)
     Private ReadOnly Seen As New HashSet(Of Form)
     Private ReadOnly ShownAt As New Dictionary(Of Form, Date)
+    Private ReadOnly ActivatedForms As New HashSet(Of Form)
     Private Watcher As System.Windows.Forms.Timer
     Private ReplyFailure As Exception
 
@@ -69,10 +70,19 @@ Public Module UI
         Seen.RemoveWhere(Function(d) Not d.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
             If Not f.Visible OrElse Not f.Modal OrElse Seen.Contains(f) Then Continue For
-            ' Answered once the window manager has activated it, as a user would (2 s at most).
-            If Not ShownAt.ContainsKey(f) Then ShownAt(f) = Now
-            If Form.ActiveForm IsNot f AndAlso Now < ShownAt(f).AddSeconds(2) Then Continue For
+            ' Answered once the window manager has activated it and its Activated handlers have run,
+            ' as a user would; a form whose Activated came before it was first seen here waits half a
+            ' second, one never activated 2 s.
+            If Not ShownAt.ContainsKey(f) Then
+                ShownAt(f) = Now
+                AddHandler f.Activated, AddressOf Activated
+            End If
+            Dim waited As TimeSpan = Now - ShownAt(f)
+            If Not ActivatedForms.Contains(f) AndAlso Not (Form.ActiveForm Is f AndAlso waited.TotalSeconds >= 0.5) _
+                AndAlso waited.TotalSeconds < 2 Then Continue For
+            RemoveHandler f.Activated, AddressOf Activated
             ShownAt.Remove(f)
+            ActivatedForms.Remove(f)
             Seen.Add(f)
             Dim text As String = MessageText(f)
             If text IsNot Nothing Then Messages.Add(text)
@@ -87,6 +97,10 @@ Public Module UI
                                          End Try
                                      End Sub))
         Next
+    End Sub
+
+    Private Sub Activated(ByVal sender As Object, ByVal e As EventArgs)
+        ActivatedForms.Add(CType(sender, Form))
     End Sub
 
     ''' <summary>The text of a message box, Nothing for any other form.</summary>
