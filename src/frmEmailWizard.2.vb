@@ -487,7 +487,7 @@ Partial Public Class frmEmailWizard
     ''' Flow: pick a file, stage every line in TempAddressFile, then let frmImport set the import
     ''' fields. Next, record an AddressFileInfo in RemoveAddressFiles and have ProccessRemoveList
     ''' replace its line count with the valid-address count. A row is added to
-    ''' lvDontSendAddressFiles only when that count is above 0.
+    ''' lvDontSendAddressFiles only when that count is above 0; otherwise the entry is dropped again.
     ''' </summary>
     Private Sub OpenRemoveList()
 
@@ -577,6 +577,7 @@ Partial Public Class frmEmailWizard
             ' IsEMailAddress, EmailRecords for index 2 goes from 5 to 3.
             Call ProccessRemoveList(CShort(RemoveAddressFiles.Count - 1))
             If RemoveAddressFiles((RemoveAddressFiles.Count - 1)).EmailRecords = 0 Then
+                RemoveAddressFiles.RemoveAt(RemoveAddressFiles.Count - 1)
                 MsgBox("No valid email addresses could be extracted from the text file!", MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
@@ -753,9 +754,10 @@ Partial Public Class frmEmailWizard
             SendAddressFiles.Add(nfo)
 
             ' As in OpenRemoveList, the entry's line count is replaced by the number of addresses
-            ' that pass IsEMailAddress, and a count of 0 stops before a row is added.
+            ' that pass IsEMailAddress, and a count of 0 drops the entry before a row is added.
             Call ProccessRecipList(CShort(SendAddressFiles.Count - 1))
             If SendAddressFiles((SendAddressFiles.Count - 1)).EmailRecords = 0 Then
+                SendAddressFiles.RemoveAt(SendAddressFiles.Count - 1)
                 MsgBox("No valid email addresses could be extracted from the text file!", MsgBoxStyle.Exclamation)
                 Exit Sub
             End If

@@ -860,6 +860,7 @@ Partial Public Class frmEmailWizard
 
     ''' <summary>
     ''' Sends to, or in test mode only checks, one recipient and records the outcome in rec.
+    ''' The session log joins its fields with plain commas, so the comments written here hold none.
     ''' </summary>
     Private Sub SendOneEmail(ByVal rec As EmailRecord, ByVal ThreadIndex As Integer)
       Dim smtp As New EASendMail.SmtpClient
@@ -905,7 +906,7 @@ Partial Public Class frmEmailWizard
               If UseTestMode Then
                 rec.ValidAddress = smtp.TestRecipient(server, mail, sTranscript)
                 rec.SessionLog &= sTranscript
-                rec.Comments = If(rec.ValidAddress, "Recipient accepted (test mode, nothing sent)", "Recipient refused by " & sMx)
+                rec.Comments = If(rec.ValidAddress, "Recipient accepted (test mode; nothing sent)", "Recipient refused by " & sMx)
               Else
                 smtp.SendMail(server, mail)
                 rec.ValidAddress = True
@@ -918,14 +919,14 @@ Partial Public Class frmEmailWizard
               rec.SessionLog &= ex.Message
               Exit For
             Catch ex As Exception
-              rec.Comments = "Delivery failed: " & ex.Message
+              rec.Comments = "Delivery failed: " & Replace(ex.Message, ",", ";")
               rec.SessionLog &= sMx & ": " & ex.Message & vbCrLf
             End Try
           Next
         End If
       Catch ex As Exception
         rec.ValidAddress = False
-        rec.Comments = "Delivery failed: " & ex.Message
+        rec.Comments = "Delivery failed: " & Replace(ex.Message, ",", ";")
         rec.SessionLog &= ex.Message
       End Try
 

@@ -396,6 +396,11 @@ Public Class frmImport
         LoadRecords()
     End Sub
 
+    Private Sub txtOtherDelimiter_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtOtherDelimiter.TextChanged
+        lstColumns.Items.Clear()
+        LoadRecords()
+    End Sub
+
     ''' <summary>
     ''' Resets every header to "Column n" and then marks the chosen column. This replaces any field
     ''' names taken from a header row.

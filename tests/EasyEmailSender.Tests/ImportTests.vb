@@ -33,12 +33,19 @@ Public Class ImportTests
                                            d.chkHasTextQualifier.Checked = True
                                            d.lstColumns.SelectedIndex = 1
                                        End Sub))
+                   Assert.Equal({"Ann Lee,ann@example.com", "Bob,bob@example.com"},
+                                Import(f, TempFile("pipe.txt", "Ann Lee|ann@example.com", "Bob|bob@example.com"), 1,
+                                       Sub(d)
+                                           d.optOther.Checked = True
+                                           d.txtOtherDelimiter.Text = "|"
+                                           d.lstColumns.SelectedIndex = 1
+                                       End Sub))
                    Assert.Equal({"ann@example.com", "bob@example.com", "carl@example.com"},
                                 Import(f, TempFile("text.txt", "Write to ann@example.com or bob@example.com today", "nothing here", "carl@example.com"), 2))
                    Assert.Equal({"ann@example.com", "bob@example.com", "carl@example.com", "Invalid Mail List Format"},
                                 Import(f, TempFile("list.txt", "Ann Example <ann@example.com>", """Bob"" <bob@example.com>", "<carl@example.com>", "garbage"), 3))
 
-                   Assert.Equal({"One Address Per Line 2", "Delimited 2", "Text 3", "Mail List 3"},
+                   Assert.Equal({"One Address Per Line 2", "Delimited 2", "Delimited 2", "Text 3", "Mail List 3"},
                                 f.lvAddressFiles.Items.Cast(Of ListViewItem).Select(Function(r) r.SubItems(1).Text & " " & r.SubItems(2).Text))
                    f.Hide()
                End Sub)

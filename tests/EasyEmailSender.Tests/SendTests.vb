@@ -13,11 +13,12 @@ Public Class SendTests
 
     ''' <summary>
     ''' Walks the wizard as a user does: typed recipients, remove-list addresses, excluded domains,
-    ''' then the message form, and stops on the send page.
+    ''' then the message form, and stops on the send page; onListPage acts on the recipient page and
+    ''' on the remove-list page before Next.
     ''' </summary>
     Friend Shared Function ReachSendPage(ByVal recipients() As String, Optional ByVal removed() As String = Nothing,
                                           Optional ByVal excluded() As String = Nothing, Optional ByVal attachment As String = Nothing,
-                                          Optional ByVal recipientFile As String = Nothing) As frmEmailWizard
+                                          Optional ByVal recipientFile As String = Nothing, Optional ByVal onListPage As Action(Of frmEmailWizard) = Nothing) As frmEmailWizard
         Dim f = StartWizard()
         For Each address In recipients
             Reply(Type(address))
@@ -27,11 +28,13 @@ Public Class SendTests
             Reply(PickFiles(recipientFile), Click("Load List"))
             f.cmdAddAddressFile.PerformClick()
         End If
+        onListPage?.Invoke(f)
         f.cmdNext.PerformClick()
         For Each address In If(removed, {})
             Reply(Type(address))
             f.cmdAddToDontSendIndList.PerformClick()
         Next
+        onListPage?.Invoke(f)
         f.cmdNext.PerformClick()
         For Each domain In If(excluded, {})
             Reply(Type(domain))
@@ -158,6 +161,42 @@ Public Class SendTests
                        Assert.InRange(smtp.MessageCount, 1, 3)
                        Assert.Equal("Send Mail", f.cmdSendMail.Text)
                        Assert.True(f.cmdSendMail.Enabled)
+                       f.Hide()
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FilesRemovedFromTheListPagesNoLongerCountAtSend()
+        UI.Run(Sub()
+                   UseLocalServers()
+                   ' Each file is added on its name column first, which gives no valid address, then on
+                   ' its address column, and that row is removed.
+                   Dim addTwiceAndRemove = Sub(file As String, add As Button, rows As ListView, remove As Button)
+                                               For Each column In {0, 1}
+                                                   Reply(PickFiles(file), [On](Of frmImport)(Sub(d)
+                                                                                                  d.lstFileType.SelectedIndex = 1
+                                                                                                  d.lstColumns.SelectedIndex = column
+                                                                                                  d.cmdImport.PerformClick()
+                                                                                              End Sub))
+                                                   add.PerformClick()
+                                               Next
+                                               rows.Items.Cast(Of ListViewItem).Single().Selected = True
+                                               remove.PerformClick()
+                                           End Sub
+                   Dim recipients = TempFile("recipients.csv", "Bob Lee,bob@example.org")
+                   Dim optOut = TempFile("optout.csv", "Ann Lee,ann@example.org")
+                   Using smtp As New LocalSmtp
+                       Dim f = ReachSendPage({"ann@example.org"}, onListPage:=Sub(w)
+                                                                                  If w.XtraTabControl1.SelectedTabPageIndex = 0 Then
+                                                                                      addTwiceAndRemove(recipients, w.cmdAddAddressFile, w.lvAddressFiles, w.cmdRemoveAddressFile)
+                                                                                  Else
+                                                                                      addTwiceAndRemove(optOut, w.cmdAddToDontSendList, w.lvDontSendAddressFiles, w.cmdRemoveFromDontSendList)
+                                                                                  End If
+                                                                              End Sub)
+                       SendAndWait(f)
+                       Assert.Equal(2, Messages.Where(Function(m) m.StartsWith("No valid email addresses")).Count())
+                       Assert.Contains("ann@example.org", smtp.Messages.Single())
                        f.Hide()
                    End Using
                End Sub)
