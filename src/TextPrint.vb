@@ -27,7 +27,10 @@ Public Class TextPrint
 
     Protected Overrides Sub OnPrintPage(ByVal e As PrintPageEventArgs)
         MyBase.OnPrintPage(e)
-        Dim area As RectangleF = e.MarginBounds
+        ' Laid out in points (the margins come in hundredths of an inch): on a printer page, Mono
+        ' places text in points whatever the page unit.
+        e.Graphics.PageUnit = GraphicsUnit.Point
+        Dim area As RectangleF = RectangleF.FromLTRB(e.MarginBounds.Left * 0.72F, e.MarginBounds.Top * 0.72F, e.MarginBounds.Right * 0.72F, e.MarginBounds.Bottom * 0.72F)
         Dim y As Single = area.Top
         Do While m_NextLine < m_Lines.Length
             ' An empty line is measured as a space so that it still takes a line's height.

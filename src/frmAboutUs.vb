@@ -9,7 +9,7 @@ Public Class frmAboutUs
         ' My.Application.Info reads this program's assembly, whichever program hosts the form.
         Me.Text = "About " & My.Application.Info.ProductName
         lblProductName.Text = My.Application.Info.ProductName
-        lblVersion.Text = "Version " & My.Application.Info.Version.ToString
+        lblVersion.Text = "Version " & My.Application.Info.Version.ToString(2)
         If gbRegStatus = True Then
             lblRegStatus.Text = "Pro Version, registered to " & gCompanyName
         Else

@@ -13,14 +13,16 @@ Public Class ToolsTests
     End Function
 
     <Fact>
-    Public Sub WhoisShowsAndSavesTheAnswerOfTheLocalServer()
+    Public Sub WhoisShowsSavesAndPrintsTheAnswerOfTheLocalServer()
         Dim listener As New TcpListener(IPAddress.Loopback, 43)
         listener.Start()
         Dim asked As String = Nothing
+        ' Long enough for two printed pages.
+        Dim lines = {"Domain Name: EXAMPLE.COM", "Registrar: Local Test"}.Concat(Enumerable.Range(1, 90).Select(Function(i) "Status line " & i)).ToArray()
         Dim server As New Thread(Sub()
                                      Using client = listener.AcceptTcpClient(), stream = client.GetStream()
                                          asked = New StreamReader(stream).ReadLine()
-                                         Dim answer = System.Text.Encoding.ASCII.GetBytes("Domain Name: EXAMPLE.COM" & vbCrLf & "Registrar: Local Test" & vbCrLf)
+                                         Dim answer = System.Text.Encoding.ASCII.GetBytes(String.Join(vbCrLf, lines) & vbCrLf)
                                          stream.Write(answer, 0, answer.Length)
                                      End Using
                                  End Sub) With {.IsBackground = True}
@@ -32,11 +34,15 @@ Public Class ToolsTests
                        Dim saved = Path.Combine(Path.GetDirectoryName(TempFile("x.txt")), "whois.txt")
                        Dim shown As String = Nothing
                        Dim whois As frmWhois = Nothing
+                       ' The default printer is the README's PDF printer, which writes each job to ~/PDF.
+                       Dim pdfs = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+                       Dim printed = If(Directory.Exists(pdfs), Directory.GetFiles(pdfs), {})
                        Reply([On](Of frmWhois)(Sub(d)
                                                    whois = d
                                                    d.txtQuery.Text = "example.com"
                                                    d.cmdVerify.PerformClick()
                                                    shown = d.RichTextBox1.Text
+                                                   d.cmdPrint.PerformClick()
                                                    d.cmdSave.PerformClick()
                                                    d.txtQuery.Text = ""
                                                    d.cmdVerify.PerformClick()
@@ -48,6 +54,11 @@ Public Class ToolsTests
                        Assert.Contains("Registrar: Local Test", shown)
                        Assert.Contains("Registrar: Local Test", File.ReadAllText(saved))
                        Assert.Equal({"Please enter a domain name in the box provided."}, Messages)
+                       WaitFor(Function() Directory.Exists(pdfs) AndAlso Directory.GetFiles(pdfs).Except(printed).Any())
+                       Pump(2000)
+                       Dim pdf = Directory.GetFiles(pdfs).Except(printed).Single()
+                       Dim pdftotext = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                       Assert.Equal(lines, pdftotext.StandardOutput.ReadToEnd().Split({vbLf, vbFormFeed}, StringSplitOptions.RemoveEmptyEntries))
                        f.Hide()
                    End Sub)
         Finally
@@ -113,7 +124,7 @@ Public Class ToolsTests
                                                  d.cmdClose.PerformClick()
                                              End Sub))
                    f.AboutEasyEmailSenderToolStripMenuItem.PerformClick()
-                   Assert.Equal("EasyEmailSender Version 1.0.0.0 FREE Version", status)
+                   Assert.Equal("Easy Email Sender Version 4.3 FREE Version", status)
                    f.Hide()
                End Sub)
     End Sub
