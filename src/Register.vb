@@ -5,7 +5,7 @@ Imports System.Threading
 Public Class Register
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Dim WithEvents Timer As New Timers.Timer
+    Dim WithEvents Timer As New Timers.Timer With {.SynchronizingObject = Me}
     ''' <summary>
     ''' Stays False until the fade has finished, so Register_Closing cancels every close request
     ''' until then and lets only the final Close through.

@@ -413,20 +413,19 @@ Partial Public Class frmEmailWizard
     ''' </summary>
     Private Sub SaveRemoveWordsList()
         Try
-            Dim m_Writer As StreamWriter
-            m_Writer = New StreamWriter(Application.StartupPath & "\rwords.txt", False)
-            Dim i As Short
+            Using m_Writer As New StreamWriter(Application.StartupPath & "\rwords.txt", False)
+                Dim i As Short
 
-            ' The loop counter is a Short, so a list longer than 32,767 items overflows and the
-            ' empty Catch ends the save.
-            For i = 0 To lvWordExcludeList.Items.Count - 1
-                m_Writer.WriteLine(lvWordExcludeList.Items(i).Text)
-            Next
+                ' The loop counter is a Short, so a list longer than 32,767 items overflows and the
+                ' Catch ends the save with a message.
+                For i = 0 To lvWordExcludeList.Items.Count - 1
+                    m_Writer.WriteLine(lvWordExcludeList.Items(i).Text)
+                Next
 
-            m_Writer.Close()
+            End Using
 
         Catch ex As Exception
-
+            MsgBox("The word list could not be saved: " & ex.Message, MsgBoxStyle.Critical)
         End Try
 
     End Sub
@@ -437,18 +436,17 @@ Partial Public Class frmEmailWizard
     ''' </summary>
     Private Sub SaveDomainList()
         Try
-            Dim m_Writer As StreamWriter
-            m_Writer = New StreamWriter(Application.StartupPath & "\rdomains.txt", False)
-            Dim i As Short
+            Using m_Writer As New StreamWriter(Application.StartupPath & "\rdomains.txt", False)
+                Dim i As Short
 
-            For i = 0 To lvDomainExludeList.Items.Count - 1
-                m_Writer.WriteLine(lvDomainExludeList.Items(i).Text)
-            Next
+                For i = 0 To lvDomainExludeList.Items.Count - 1
+                    m_Writer.WriteLine(lvDomainExludeList.Items(i).Text)
+                Next
 
-            m_Writer.Close()
+            End Using
 
         Catch ex As Exception
-
+            MsgBox("The domain list could not be saved: " & ex.Message, MsgBoxStyle.Critical)
         End Try
 
     End Sub
@@ -590,7 +588,8 @@ Partial Public Class frmEmailWizard
             lvDontSendAddressFiles.Items.Add(lstItem)
 
         Catch ex As Exception
-
+            Me.Cursor = Cursors.Default
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
@@ -770,7 +769,8 @@ Partial Public Class frmEmailWizard
             lvAddressFiles.Items.Add(lstItem)
 
         Catch ex As Exception
-
+            Me.Cursor = Cursors.Default
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 

@@ -585,9 +585,13 @@ Partial Public Class frmEmailWizard
       '------------------------------------------------------------------------------------------------------------
       On Error Resume Next
 
-      ' Append is False, so an existing file at FileName is overwritten. Under On Error Resume
-      ' Next, a failure here is skipped silently and the method keeps running.
+      ' Append is False, so an existing file at FileName is overwritten. A file that cannot be
+      ' created is reported and nothing more is written.
       Dim sw As New System.IO.StreamWriter(FileName, False)
+      If Err.Number <> 0 Then
+        MsgBox("The log could not be written: " & Err.Description, MsgBoxStyle.Critical)
+        Exit Sub
+      End If
 
       ' Five columns; every data row below must supply values in this same order.
       Dim sHeaders As String = "Email,Status,Comments,MX Server,Time Finished"
@@ -747,7 +751,7 @@ Partial Public Class frmEmailWizard
       PortNumber = CInt(GetSetting("EasyEmailSender", "Settings", "Port", "25"))
       UseAuthentication = CBool(GetSetting("EasyEmailSender", "Settings", "SmtpAuth", "False"))
       UserName = GetSetting("EasyEmailSender", "Settings", "Username", "")
-      Password = GetSetting("EasyEmailSender", "Settings", "Password", "")
+      Password = UnprotectSetting(GetSetting("EasyEmailSender", "Settings", "Password", ""))
       UseSSL = CBool(GetSetting("EasyEmailSender", "Settings", "UseSSLConnection", "False"))
       Threads = CInt(GetSetting("EasyEmailSender", "Settings", "Threads", "50"))
       DnsServer = GetDnsServer()

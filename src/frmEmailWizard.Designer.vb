@@ -1042,7 +1042,7 @@ Partial Class frmEmailWizard
         '
         'cmdSettings
         '
-        Me.cmdSettings.ContextMenuStrip = Me.ContextMenuStripHelp
+        Me.cmdSettings.ContextMenuStrip = Me.ContextMenuStripSettings
         Me.cmdSettings.ImageIndex = 14
         Me.cmdSettings.ImageList = Me.imageCollection2
         Me.cmdSettings.Location = New System.Drawing.Point(157, 10)

@@ -295,10 +295,10 @@ Public Class frmImport
 
                 For i = 0 To 9
                     lsiNext = New ListViewItem
-                    ' The empty branch skips the header row, so at most nine data rows are
-                    ' previewed when the first row holds field names.
+                    ' This branch skips the header row, so at most nine data rows are previewed
+                    ' when the first row holds field names, and none when it is the only row.
                     If chk1stRowHasNames.Checked = True And i = 0 Then
-
+                        If frm.TempAddressFile.Count = i + 1 Then Exit Sub
                     Else
                         If chkHasTextQualifier.Checked = True Then
                             ' Qualifiers are removed before splitting, so a delimiter inside a
@@ -345,9 +345,8 @@ Public Class frmImport
                             lsiLine = New ListViewItem
                             lsiLine.Text = arrColumns(x)
                             lvEmails.Items.Add(lsiLine)
-                            ' Reaching ten rows ends the word scan of the current line only; the
-                            ' outer loop still moves on to the next record.
-                            If lvEmails.Items.Count >= 10 Then Exit For
+                            ' Reaching ten rows ends the preview.
+                            If lvEmails.Items.Count >= 10 Then Exit Sub
                         End If
                     Next x
                     If frm.TempAddressFile.Count = i + 1 Then Exit Sub

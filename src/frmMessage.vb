@@ -244,7 +244,7 @@ Public Class frmMessage
             'open file in the default browser
             OpenWithSystemHandler(fname & "\temp.htm")
         Catch ex As Exception
-            'do nothing
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 

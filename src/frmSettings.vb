@@ -95,7 +95,8 @@ Public Class frmSettings
     ''' <summary>
     ''' Writes every control through VB's SaveSetting, which stores strings under the current user's
     ''' registry key for this app and section. Booleans become "True" or "False", and LoadSettings
-    ''' converts them back. The charset is stored as the list index, not the header name.
+    ''' converts them back. The charset is stored as the list index, not the header name, and the
+    ''' password encrypted by ProtectSetting.
     ''' </summary>
     Private Sub SaveSettings()
         On Error Resume Next
@@ -109,7 +110,7 @@ Public Class frmSettings
         SaveSetting("EasyEmailSender", "Settings", "Port", numPortNumber.Value)
         SaveSetting("EasyEmailSender", "Settings", "SmtpAuth", chkAuth.Checked)
         SaveSetting("EasyEmailSender", "Settings", "Username", textUser.Text)
-        SaveSetting("EasyEmailSender", "Settings", "Password", textPassword.Text)
+        SaveSetting("EasyEmailSender", "Settings", "Password", ProtectSetting(textPassword.Text))
         SaveSetting("EasyEmailSender", "Settings", "UseSSLConnection", chkSSL.Checked)
         ' AutoDetect is stored as "yes" or "no", and LoadSettings tests it against "yes".
         If optAutoDetect.Checked = True Then
@@ -157,7 +158,7 @@ Public Class frmSettings
         ' and the username and password are assigned afterwards either way.
         chkAuth.Checked = GetSetting("EasyEmailSender", "Settings", "SmtpAuth", CStr(False))
         textUser.Text = GetSetting("EasyEmailSender", "Settings", "Username", "")
-        textPassword.Text = GetSetting("EasyEmailSender", "Settings", "Password", "")
+        textPassword.Text = UnprotectSetting(GetSetting("EasyEmailSender", "Settings", "Password", ""))
         chkSSL.Checked = GetSetting("EasyEmailSender", "Settings", "UseSSLConnection", CStr(False))
         ' On a first run no value exists, so the "yes" default selects auto-detect. Checking
         ' optAutoDetect fires its handler, which queries the default name server, and the line

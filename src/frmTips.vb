@@ -13,7 +13,7 @@ Public Class frmTips
     ''' Starts at 0 to match the Tip1 page that Load opens first.
     ''' </summary>
     Dim CurrentTipIndex As Short = 0
-    Private WithEvents Timer As New System.Timers.Timer
+    Private WithEvents Timer As New System.Timers.Timer With {.SynchronizingObject = Me}
     ''' <summary>
     ''' Set only when the fade ends, so the final Close passes FormClosing.
     ''' </summary>
@@ -24,6 +24,7 @@ Public Class frmTips
         ' At 0.1 per 60 ms tick, a fade from full opacity takes about ten ticks.
         Me.Opacity = Me.Opacity - 0.1
         If Me.Opacity = 0 Then
+            Timer.Enabled = False
             blnClose = True
             Me.Close()
         End If

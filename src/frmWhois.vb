@@ -4,7 +4,7 @@ Imports Easy_Email_Sender.Org.Mentalis.Utilities
 
 Public Class frmWhois
 
-    Private WithEvents Timer As New System.Timers.Timer
+    Private WithEvents Timer As New System.Timers.Timer With {.SynchronizingObject = Me}
     Private blnClose As Boolean = False
     ''' <summary>
     ''' Each tick removes 0.1 opacity. From fully opaque, about ten 60 ms ticks (roughly 600 ms)
@@ -19,6 +19,7 @@ Public Class frmWhois
         If Me.Opacity = 0 Then
             ' The flag must be set before Close, or FormClosing would cancel this close too and
             ' restart the fade without end.
+            Timer.Enabled = False
             blnClose = True
             Me.Close()
         End If

@@ -22,7 +22,8 @@ Module modMain
     ''' <summary>
     ''' Reads from HKEY_LOCAL_MACHINE\Software\EasyEmailSender, a different store from the
     ''' GetSetting calls below, which use the per-user VB settings area. The value comes back
-    ''' through a String, so numeric registry values are returned as text.
+    ''' through a String, so numeric registry values are returned as text. Before the key exists, as
+    ''' on a first run, DefualtValue is returned.
     ''' </summary>
     Public Function GetRegistrySetting(ByVal SoftName As String, ByVal Subkey As String, ByVal SettingName As String, ByVal DefualtValue As Object) As Object
         On Error Resume Next
@@ -35,7 +36,9 @@ Module modMain
 
         'Read Value 
         Dim szTemp As String = hkcu.GetValue(SettingName, DefualtValue)
-        GetRegistrySetting = szTemp
+        GetRegistrySetting = If(szTemp, DefualtValue)
+        hkcu.Close()
+        hkcu1.Close()
 
     End Function
 
@@ -55,8 +58,30 @@ Module modMain
 
         'Save Value 
         hkcu.SetValue(SettingName, Value)
+        hkcu.Close()
+        hkcu1.Close()
 
     End Sub
+
+    ''' <summary>
+    ''' A secret such as the relay password is stored encrypted for the current Windows user
+    ''' (DPAPI), as Base64 text, instead of as plain text.
+    ''' </summary>
+    Public Function ProtectSetting(ByVal sText As String) As String
+        Return Convert.ToBase64String(System.Security.Cryptography.ProtectedData.Protect(System.Text.Encoding.UTF8.GetBytes(sText), Nothing, System.Security.Cryptography.DataProtectionScope.CurrentUser))
+    End Function
+
+    ''' <summary>
+    ''' Reverses ProtectSetting. A value saved before passwords were protected does not decrypt
+    ''' and is returned as it is stored.
+    ''' </summary>
+    Public Function UnprotectSetting(ByVal sStored As String) As String
+        Try
+            Return System.Text.Encoding.UTF8.GetString(System.Security.Cryptography.ProtectedData.Unprotect(Convert.FromBase64String(sStored), Nothing, System.Security.Cryptography.DataProtectionScope.CurrentUser))
+        Catch ex As Exception
+            Return sStored
+        End Try
+    End Function
 
     ''' <summary>
     ''' Compares the stored RegKey with one fixed string, ignoring case. CustName is read into

@@ -50,6 +50,16 @@ Public Class ListPageTests
     End Sub
 
     <Fact>
+    Public Sub ListFolderGivesItsDefaultUntilOneIsSaved()
+        UI.Run(Sub()
+                   Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software", True).DeleteSubKeyTree("EasyEmailSender", False)
+                   Assert.Equal("c:\", GetRegistrySetting("EasyEmailSender", "Settings", "RecipListFolderStartDir", "c:\"))
+                   SaveRegistrySetting("EasyEmailSender", "Settings", "RecipListFolderStartDir", "/tmp")
+                   Assert.Equal("/tmp", GetRegistrySetting("EasyEmailSender", "Settings", "RecipListFolderStartDir", "c:\"))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub RemoveListPageTakesTypedAddressesAndFiles()
         UI.Run(Sub()
                    ResetSettings()
@@ -98,6 +108,25 @@ Public Class ListPageTests
                    Assert.Equal({"free money"}, restarted.lvWordExcludeList.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray())
                    Assert.Equal({"spam.test", ".ru"}, restarted.lvDomainExludeList.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray())
                    Assert.True(restarted.cmdRemoveWord.Enabled)
+
+                   ' A list file that cannot be written is reported.
+                   Dim words = Path.Combine(Application.StartupPath, "rwords.txt"), domains = Path.Combine(Application.StartupPath, "rdomains.txt")
+                   File.Delete(words)
+                   File.Delete(domains)
+                   Directory.CreateDirectory(words)
+                   Directory.CreateDirectory(domains)
+                   Try
+                       Reply(Type("ann@example.com"), Type("casino"), Click(), Type("spam2.test"))
+                       restarted.cmdAddIndividualAddress.PerformClick()
+                       restarted.cmdNext.PerformClick()
+                       restarted.cmdNext.PerformClick()
+                       restarted.cmdAddWord.PerformClick()
+                       restarted.cmdAddDomain.PerformClick()
+                       Assert.Equal(2, Messages.Where(Function(m) m.Contains("could not be saved")).Count())
+                   Finally
+                       Directory.Delete(words)
+                       Directory.Delete(domains)
+                   End Try
                    restarted.Hide()
                End Sub)
     End Sub
@@ -179,8 +208,8 @@ Public Class ListPageTests
                    tips.cmdNext.PerformClick()
                    tips.cmdNext.PerformClick()
                    Assert.Equal("Tip2.html", shown())
-                   tips.Hide()
-                   tips.Dispose()
+                   tips.cmdClose.PerformClick()
+                   WaitFor(Function() tips.IsDisposed, 5)
                    f.Hide()
                End Sub)
     End Sub

@@ -106,7 +106,7 @@ Public Class SendTests
                    SaveSetting("EasyEmailSender", "Settings", "Port", "25")
                    SaveSetting("EasyEmailSender", "Settings", "SmtpAuth", "True")
                    SaveSetting("EasyEmailSender", "Settings", "Username", "mailer")
-                   SaveSetting("EasyEmailSender", "Settings", "Password", "secret")
+                   SaveSetting("EasyEmailSender", "Settings", "Password", ProtectSetting("secret"))
                    Using smtp As New LocalSmtp
                        Dim f = ReachSendPage({"ann@nomx.net", "bob@nomx.net"})
                        SendAndWait(f)

@@ -58,6 +58,7 @@ Public Class SettingsTests
                    Assert.Equal({"0|7|True|True|/tmp/logs/|24|True|127.0.0.1|9|30||25|False|||False",
                                  "1|1|False|True|/tmp/logs/|24|True|127.0.0.1|9|45|relay.example.test|587|True|ann|secret|True"}, seen)
                    Assert.Equal("relay.example.test", Saved("Server"))
+                   Assert.DoesNotContain("secret", Saved("Password"))
                    Assert.Equal(45, GetSmtpTOSetting())
                    f.Hide()
                End Sub)

@@ -21,6 +21,8 @@ Public Module UI
     Private ReplyFailure As Exception
 
     Sub New()
+        ' A control touched from another thread throws, as .NET makes it throw under a debugger.
+        Control.CheckForIllegalCrossThreadCalls = True
         Dim t As New Thread(Sub()
                                 For Each job As Action In Work.GetConsumingEnumerable()
                                     job()
