@@ -17,12 +17,8 @@ Partial Public Class frmEmailWizard
     ''' assignment past its bounds throws.
     ''' </summary>
     Private Sub InitCharset()
-        Dim i As Integer, j As Short, k As Short
-        Dim sCodePage As String
+        Dim i As Integer
         i = 0
-
-        sCodePage = System.Text.Encoding.Default.HeaderName
-
 
         ' Row 0. The index i advances after every pair.
         m_arCharset(i, 0) = "Arabic(Windows)"
@@ -245,7 +241,7 @@ Partial Public Class frmEmailWizard
             ' to Boolean, so tips appear until a different value is saved. If the stored text
             ' cannot be converted, Resume Next skips the assignment and bShowTips keeps its
             ' default of False.
-            Dim bShowTips As Boolean = CType(GetSetting("EasyEmailSender", "Settings", "ShowTips", CType(True, String)), Boolean)
+            Dim bShowTips As Boolean = GetSetting("EasyEmailSender", "Settings", "ShowTips", "True")
 
             If bShowTips Then
                 Dim frm As New frmTips
@@ -389,7 +385,6 @@ Partial Public Class frmEmailWizard
 
             Dim lstItem As ListViewItem
             lvWordExcludeList.Items.Clear()
-            Dim i As Int32
             While m_Reader.Peek() <> -1
                 lstItem = New System.Windows.Forms.ListViewItem
                 ' Index into the list view's image list.
@@ -495,7 +490,6 @@ Partial Public Class frmEmailWizard
         Dim nfo As New AddressFileInfo
 
         Dim sFullPathName As String
-        Dim sFileName As String
 
         ' The last folder used is kept in the registry. "c:\" is the starting folder the first
         ' time.
@@ -573,8 +567,8 @@ Partial Public Class frmEmailWizard
             ' Passes the index of the entry just added. Example: with two remove lists already
             ' loaded, this one is index 2. If its file has 5 lines and 3 of them pass
             ' IsEMailAddress, EmailRecords for index 2 goes from 5 to 3.
-            Call ProccessRemoveList(CShort(RemoveAddressFiles.Count - 1))
-            If RemoveAddressFiles((RemoveAddressFiles.Count - 1)).EmailRecords = 0 Then
+            Call ProccessRemoveList(RemoveAddressFiles.Count - 1)
+            If RemoveAddressFiles(RemoveAddressFiles.Count - 1).EmailRecords = 0 Then
                 RemoveAddressFiles.RemoveAt(RemoveAddressFiles.Count - 1)
                 MsgBox("No valid email addresses could be extracted from the text file!", MsgBoxStyle.Exclamation)
                 Exit Sub
@@ -617,7 +611,7 @@ Partial Public Class frmEmailWizard
                         rCount += 1
                     End If
                 Next
-                RemoveAddressFiles((ListIndex)).EmailRecords = rCount
+                RemoveAddressFiles(ListIndex).EmailRecords = rCount
 
             Case RecordType.DELIMITED
                 For i = 0 To TempAddressFile.Count - 1
@@ -637,13 +631,13 @@ Partial Public Class frmEmailWizard
                         rCount += 1
                     End If
                 Next
-                RemoveAddressFiles((ListIndex)).EmailRecords = rCount
+                RemoveAddressFiles(ListIndex).EmailRecords = rCount
 
             Case RecordType.PLAIN_TEXT
                 TempAddressFile.Clear()
 
                 Dim m_Reader As StreamReader
-                m_Reader = New StreamReader(RemoveAddressFiles((ListIndex)).ImportFilePath.ToString, False)
+                m_Reader = New StreamReader(RemoveAddressFiles(ListIndex).ImportFilePath.ToString, False)
 
                 While m_Reader.Peek() <> -1
                     sLine = m_Reader.ReadLine
@@ -657,7 +651,7 @@ Partial Public Class frmEmailWizard
                 End While
 
                 m_Reader.Close()
-                RemoveAddressFiles((ListIndex)).EmailRecords = rCount
+                RemoveAddressFiles(ListIndex).EmailRecords = rCount
 
             ' Each raw line goes through GetEmailFromMailListRecord, and only its result is
             ' tested.
@@ -670,7 +664,7 @@ Partial Public Class frmEmailWizard
                     End If
 
                 Next
-                RemoveAddressFiles((ListIndex)).EmailRecords = rCount
+                RemoveAddressFiles(ListIndex).EmailRecords = rCount
 
 
         End Select
@@ -691,7 +685,6 @@ Partial Public Class frmEmailWizard
         Dim nfo As New AddressFileInfo
 
         Dim sFullPathName As String
-        Dim sFileName As String
 
         Dim sStartDir As String = GetRegistrySetting("EasyEmailSender", "Settings", "RecipListFolderStartDir", "c:\")
         Try
@@ -754,8 +747,8 @@ Partial Public Class frmEmailWizard
 
             ' As in OpenRemoveList, the entry's line count is replaced by the number of addresses
             ' that pass IsEMailAddress, and a count of 0 drops the entry before a row is added.
-            Call ProccessRecipList(CShort(SendAddressFiles.Count - 1))
-            If SendAddressFiles((SendAddressFiles.Count - 1)).EmailRecords = 0 Then
+            Call ProccessRecipList(SendAddressFiles.Count - 1)
+            If SendAddressFiles(SendAddressFiles.Count - 1).EmailRecords = 0 Then
                 SendAddressFiles.RemoveAt(SendAddressFiles.Count - 1)
                 MsgBox("No valid email addresses could be extracted from the text file!", MsgBoxStyle.Exclamation)
                 Exit Sub
@@ -794,7 +787,7 @@ Partial Public Class frmEmailWizard
                         rCount += 1
                     End If
                 Next
-                SendAddressFiles((ListIndex)).EmailRecords = rCount
+                SendAddressFiles(ListIndex).EmailRecords = rCount
 
             Case RecordType.DELIMITED
                 For i = 0 To TempAddressFile.Count - 1
@@ -812,13 +805,13 @@ Partial Public Class frmEmailWizard
                         rCount += 1
                     End If
                 Next
-                SendAddressFiles((ListIndex)).EmailRecords = rCount
+                SendAddressFiles(ListIndex).EmailRecords = rCount
 
             Case RecordType.PLAIN_TEXT
                 TempAddressFile.Clear()
 
                 Dim m_Reader As StreamReader
-                m_Reader = New StreamReader(SendAddressFiles((ListIndex)).ImportFilePath.ToString, False)
+                m_Reader = New StreamReader(SendAddressFiles(ListIndex).ImportFilePath.ToString, False)
 
                 While m_Reader.Peek() <> -1
                     sLine = m_Reader.ReadLine
@@ -832,7 +825,7 @@ Partial Public Class frmEmailWizard
                 End While
 
                 m_Reader.Close()
-                SendAddressFiles((ListIndex)).EmailRecords = rCount
+                SendAddressFiles(ListIndex).EmailRecords = rCount
 
             Case RecordType.MAIL_LIST_FORMAT
                 For i = 0 To TempAddressFile.Count - 1
@@ -843,7 +836,7 @@ Partial Public Class frmEmailWizard
                     End If
 
                 Next
-                SendAddressFiles((ListIndex)).EmailRecords = rCount
+                SendAddressFiles(ListIndex).EmailRecords = rCount
 
 
         End Select

@@ -19,10 +19,7 @@ Public Class frmImport
     ''' </summary>
     Private Sub ImportList()
         On Error Resume Next
-        Dim x As Integer
-        x = lstFileType.SelectedIndex
-
-        Select Case x
+        Select Case lstFileType.SelectedIndex
             Case 0 'One address per line
                 frm.ImportFileRecType = frmEmailWizard.RecordType.ONE_ADDRESS_PER_LINE
             Case 1 'delimited
@@ -61,9 +58,8 @@ Public Class frmImport
     ''' </summary>
     Private Sub lstFileType_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lstFileType.MouseUp
         Try
-            Dim n, y As Int16
-            n = 0
-            For y = n To lstFileType.Items.Count - 1
+            Dim y As Int16
+            For y = 0 To lstFileType.Items.Count - 1
                 lstFileType.SetItemChecked(y, False)
             Next
             lstFileType.SetItemChecked(lstFileType.SelectedIndex, True)
@@ -115,9 +111,7 @@ Public Class frmImport
     ''' </summary>
     Private Sub lstFileType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstFileType.SelectedIndexChanged
         On Error Resume Next
-        Dim x As Integer
-        x = lstFileType.SelectedIndex
-        Select Case x
+        Select Case lstFileType.SelectedIndex
             Case 0 'One Address Per Line
                 chk1stRowHasNames.Enabled = False
                 chk1stRowHasNames.Checked = False

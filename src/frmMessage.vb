@@ -50,18 +50,15 @@ Public Class frmMessage
         Dim ctrlB As ButtonBase
         Dim ctrlG As GroupBox
         Dim ctrlL As Label
-        Dim ctrlT As TextBox
 
         For Each ctrl In parent.Controls
             ctrlB = Nothing
             ctrlG = Nothing
             ctrlL = Nothing
-            ctrlT = Nothing
 
             If TypeOf ctrl Is ButtonBase Then ctrlB = CType(ctrl, ButtonBase)
             If TypeOf ctrl Is GroupBox Then ctrlG = CType(ctrl, GroupBox)
             If TypeOf ctrl Is Label Then ctrlL = CType(ctrl, Label)
-            If TypeOf ctrl Is TextBox Then ctrlT = CType(ctrl, TextBox)
 
             If ctrlB IsNot Nothing Then
                 ctrlB.FlatStyle = FlatStyle.System
@@ -178,10 +175,9 @@ Public Class frmMessage
         End If
 
         'VALIDATE FROM ADDRESS    
-        Dim EMail As String = txtFromAddress.Text
         Dim ErrorMessage As String = ""
         ' ErrorMessage is not shown; the user always sees the same general message.
-        If Not IsEMailAddress(EMail, ErrorMessage) Then
+        If Not IsEMailAddress(txtFromAddress.Text, ErrorMessage) Then
             MsgBox("Invalid email address! Please enter a valid from email address", MsgBoxStyle.Exclamation)
             txtFromAddress.Select()
             Return False
@@ -216,10 +212,8 @@ Public Class frmMessage
 
     Public Function GetHtml() As String
         On Error Resume Next
-        Dim myHtml As String
         ' If reading the editor fails, the error is skipped and the function returns Nothing.
-        myHtml = HtmlEditor1.HTMLSource
-        Return myHtml
+        Return HtmlEditor1.HTMLSource
     End Function
 
     Private Sub tbPreview_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tbPreview.ItemClick

@@ -143,23 +143,23 @@ Public Class frmSettings
         ' This must come first. Changing the index fires cboSendingMethod_SelectedIndexChanged,
         ' which clears the relay fields, sets port 25 and, for direct send, reloads Threads. The
         ' lines below then assign the stored values after those defaults.
-        cboSendingMethod.SelectedIndex = GetSetting("EasyEmailSender", "Settings", "SendingMethod", CStr(0))
+        cboSendingMethod.SelectedIndex = GetSetting("EasyEmailSender", "Settings", "SendingMethod", "0")
         ' With no stored port, the default "" cannot convert to Decimal, so this line is skipped
         ' and the port stays at 25 from the designer or the handler above.
         numPortNumber.Value = GetSetting("EasyEmailSender", "Settings", "Port", "")
-        chkTestMode.Checked = GetSetting("EasyEmailSender", "Settings", "TestMode", CStr(False))
-        chkSaveLogs.Checked = GetSetting("EasyEmailSender", "Settings", "SaveLogs", CStr(False))
+        chkTestMode.Checked = GetSetting("EasyEmailSender", "Settings", "TestMode", "False")
+        chkSaveLogs.Checked = GetSetting("EasyEmailSender", "Settings", "SaveLogs", "False")
         txtLogPath.Text = GetSetting("EasyEmailSender", "Settings", "LogPath", "")
         ' This replaces the selection InitCharset chose. With no stored value, index 27, Western
         ' European(Windows), is selected.
-        lstCharset.SelectedIndex = GetSetting("EasyEmailSender", "Settings", "Charset", CStr(27))
+        lstCharset.SelectedIndex = GetSetting("EasyEmailSender", "Settings", "Charset", "27")
         textServer.Text = GetSetting("EasyEmailSender", "Settings", "Server", "")
         ' This is set before the credentials. Turning it on only makes its handler enable fields,
         ' and the username and password are assigned afterwards either way.
-        chkAuth.Checked = GetSetting("EasyEmailSender", "Settings", "SmtpAuth", CStr(False))
+        chkAuth.Checked = GetSetting("EasyEmailSender", "Settings", "SmtpAuth", "False")
         textUser.Text = GetSetting("EasyEmailSender", "Settings", "Username", "")
         textPassword.Text = UnprotectSetting(GetSetting("EasyEmailSender", "Settings", "Password", ""))
-        chkSSL.Checked = GetSetting("EasyEmailSender", "Settings", "UseSSLConnection", CStr(False))
+        chkSSL.Checked = GetSetting("EasyEmailSender", "Settings", "UseSSLConnection", "False")
         ' On a first run no value exists, so the "yes" default selects auto-detect. Checking
         ' optAutoDetect fires its handler, which queries the default name server, and the line
         ' after next then puts the stored server into that box.
@@ -178,7 +178,7 @@ Public Class frmSettings
 
         ' This mirrors SaveSettings; relay mode keeps the 1 set by the sending-method handler.
         If cboSendingMethod.SelectedIndex = 0 Then
-            ThreadsToUse.Value = GetSetting("EasyEmailSender", "Settings", "Threads", CStr(50))
+            ThreadsToUse.Value = GetSetting("EasyEmailSender", "Settings", "Threads", "50")
         End If
 
     End Sub
@@ -349,7 +349,7 @@ Public Class frmSettings
             chkSSL.Enabled = False
             ' The count is read from the registry rather than kept from the spin box, because
             ' relay mode has already overwritten the spin box with 1.
-            ThreadsToUse.Value = CType(GetSetting("EasyEmailSender", "Settings", "Threads", CStr(50)), Decimal)
+            ThreadsToUse.Value = GetSetting("EasyEmailSender", "Settings", "Threads", "50")
             ThreadsToUse.Enabled = True
             chkAuth.Checked = False
             chkAuth.Enabled = False
@@ -399,12 +399,10 @@ Public Class frmSettings
     Private Sub optAutoDetect_CheckedChanged(ByVal sender As System.Object, _
         ByVal e As System.EventArgs) Handles optAutoDetect.CheckedChanged
         On Error Resume Next
-        Dim Dns As String = ""
         Dim QueryDns As New DnsQuery
 
         Cursor = Cursors.WaitCursor
-        Dns = QueryDns.GetDefaultNS
-        txtAutoDetectDnsServer.Text = Dns
+        txtAutoDetectDnsServer.Text = QueryDns.GetDefaultNS
         If txtAutoDetectDnsServer.Text = "" Then
             MsgBox("Error occurred querying default Dns server!", _
                 MsgBoxStyle.Critical)
@@ -434,12 +432,10 @@ Public Class frmSettings
 
         cmdQueryServer.Enabled = False
 
-        Dim Dns As String = ""
         Dim QueryDns As New DnsQuery
 
         Cursor = Cursors.WaitCursor
-        Dns = QueryDns.GetDefaultNS
-        txtAutoDetectDnsServer.Text = Dns
+        txtAutoDetectDnsServer.Text = QueryDns.GetDefaultNS
         If txtAutoDetectDnsServer.Text = "" Then
             MsgBox("Error occurred querying default Dns server!", _
                 MsgBoxStyle.Critical)

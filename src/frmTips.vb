@@ -45,11 +45,10 @@ Public Class frmTips
         WebBrowser1.Navigate(Application.StartupPath & "\Tip1.html")
 
         'This code gets the whether or not to show tips at startup
-        Dim blnShowTips As Boolean = GetSetting("EasyEmailSender", "Settings", "ShowTips", True)
         ' GetSetting returns True when nothing is stored. Assigning True raises CheckedChanged,
         ' which saves the same value again; a stored False leaves the box unchanged, so no message
         ' appears.
-        chkShowTips.Checked = blnShowTips
+        chkShowTips.Checked = GetSetting("EasyEmailSender", "Settings", "ShowTips", True)
 
         TipFiles.Add(Application.StartupPath & "\Tip1.html")
         TipFiles.Add(Application.StartupPath & "\Tip2.html")

@@ -55,8 +55,7 @@ Public Class frmWhois
         ' rather than reported.
         On Error Resume Next
         Dim MyPrinter As New TextPrint(RichTextBox1.Text)
-        Dim _font As New Font("Tahoma", 9)
-        MyPrinter.Font = _font
+        MyPrinter.Font = New Font("Tahoma", 9)
         MyPrinter.Print()
     End Sub
 
@@ -108,11 +107,9 @@ Public Class frmWhois
                 SaveFileDialog1.FileName = "Whois Results"
                 If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
 
-                    'Get the Name of the file
-                    Dim strFilename As String = SaveFileDialog1.FileName
                     ' PlainText writes only the text, with no rich-text formatting. Failures such
                     ' as a locked file are reported by the message box below.
-                    RichTextBox1.SaveFile(strFilename, RichTextBoxStreamType.PlainText)
+                    RichTextBox1.SaveFile(SaveFileDialog1.FileName, RichTextBoxStreamType.PlainText)
                 End If
             End If
         Catch ex As Exception
