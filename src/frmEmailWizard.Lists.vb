@@ -486,7 +486,7 @@ Partial Public Class frmEmailWizard
 
         Dim m_Reader As StreamReader
 
-        Dim dblCount As Long
+        Dim lLineCount As Long
         Dim nfo As New AddressFileInfo
 
         Dim sFullPathName As String
@@ -539,7 +539,7 @@ Partial Public Class frmEmailWizard
                 TempAddressFile.Add(rec)
                 ' Total lines read, valid or not. It becomes the entry's starting EmailRecords
                 ' before the Proccess routine overwrites it.
-                dblCount += 1
+                lLineCount += 1
             End While
             m_Reader.Close()
 
@@ -557,7 +557,7 @@ Partial Public Class frmEmailWizard
 
             nfo.FirstRowContainsFeildNames = FirstRowContainsFeildNames
             nfo.Delimiter = Delimiter
-            nfo.EmailRecords = dblCount
+            nfo.EmailRecords = lLineCount
             nfo.TextQualifier = TextQualifier
             nfo.VerifyColumnIndex = VerifyColumnIndex
             nfo.ImportFileRecType = ImportFileRecType
@@ -681,7 +681,7 @@ Partial Public Class frmEmailWizard
 
         Dim m_Reader As StreamReader
 
-        Dim dblCount As Long
+        Dim lLineCount As Long
         Dim nfo As New AddressFileInfo
 
         Dim sFullPathName As String
@@ -723,7 +723,7 @@ Partial Public Class frmEmailWizard
                 rec.RawAddressRecord = m_Reader.ReadLine
 
                 TempAddressFile.Add(rec)
-                dblCount += 1
+                lLineCount += 1
             End While
             m_Reader.Close()
 
@@ -738,7 +738,7 @@ Partial Public Class frmEmailWizard
 
             nfo.FirstRowContainsFeildNames = FirstRowContainsFeildNames
             nfo.Delimiter = Delimiter
-            nfo.EmailRecords = dblCount
+            nfo.EmailRecords = lLineCount
             nfo.TextQualifier = TextQualifier
             nfo.VerifyColumnIndex = VerifyColumnIndex
             nfo.ImportFileRecType = ImportFileRecType
@@ -847,11 +847,11 @@ Partial Public Class frmEmailWizard
     ''' Supplies the type column text for both list views. A value not matched by any Case returns
     ''' Nothing, the default for a String function.
     ''' </summary>
-    Private Function GetFileTypeDescription(ByVal desc As RecordType) As String
+    Private Function GetFileTypeDescription(ByVal RecType As RecordType) As String
 
         On Error Resume Next
 
-        Select Case desc
+        Select Case RecType
             Case RecordType.DELIMITED
                 GetFileTypeDescription = "Delimited"
             Case RecordType.MAIL_LIST_FORMAT

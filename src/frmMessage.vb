@@ -76,7 +76,7 @@ Public Class frmMessage
 
 #Region "Toolbar Events"
 
-    Private Sub tbSave_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tbNext.ItemClick
+    Private Sub tbNext_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tbNext.ItemClick
         On Error Resume Next
         ' The form is hidden and the send screen is requested only after every field check passes.
         ' fMain must be assigned by the owning wizard before the user can click.
@@ -222,21 +222,21 @@ Public Class frmMessage
 
     Private Sub PreviewMessage()
         Dim htmlCode As String
-        Dim fname As String = Application.StartupPath
+        Dim sFolder As String = Application.StartupPath
 
         Try
             'get html code of web browser control
             htmlCode = GetHtml()
 
             ' write html code to a file
-            Dim sw As New StreamWriter(fname & "\temp.htm", False)
+            Dim sw As New StreamWriter(sFolder & "\temp.htm", False)
             sw.Write(htmlCode)
             ' The writer is closed before the file is opened, so the browser reads the complete
             ' content.
             sw.Close()
 
             'open file in the default browser
-            OpenWithSystemHandler(fname & "\temp.htm")
+            OpenWithSystemHandler(sFolder & "\temp.htm")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try

@@ -29,16 +29,16 @@ Module modMain
         On Error Resume Next
 
         'Open Registry 
-        Dim hkcu1, hkcu As Microsoft.Win32.RegistryKey
+        Dim hkSoftware, hkProgram As Microsoft.Win32.RegistryKey
 
-        hkcu1 = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software")
-        hkcu = hkcu1.OpenSubKey("EasyEmailSender")
+        hkSoftware = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software")
+        hkProgram = hkSoftware.OpenSubKey("EasyEmailSender")
 
         'Read Value 
-        Dim szTemp As String = hkcu.GetValue(SettingName, DefualtValue)
+        Dim szTemp As String = hkProgram.GetValue(SettingName, DefualtValue)
         GetRegistrySetting = If(szTemp, DefualtValue)
-        hkcu.Close()
-        hkcu1.Close()
+        hkProgram.Close()
+        hkSoftware.Close()
 
     End Function
 
@@ -51,15 +51,15 @@ Module modMain
         On Error Resume Next
 
         'Open Registry 
-        Dim hkcu1, hkcu As Microsoft.Win32.RegistryKey
+        Dim hkSoftware, hkProgram As Microsoft.Win32.RegistryKey
 
-        hkcu1 = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software", True)
-        hkcu = hkcu1.CreateSubKey("EasyEmailSender")
+        hkSoftware = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software", True)
+        hkProgram = hkSoftware.CreateSubKey("EasyEmailSender")
 
         'Save Value 
-        hkcu.SetValue(SettingName, Value)
-        hkcu.Close()
-        hkcu1.Close()
+        hkProgram.SetValue(SettingName, Value)
+        hkProgram.Close()
+        hkSoftware.Close()
 
     End Sub
 
@@ -297,10 +297,10 @@ ErrorHandle:
     End Function 'GetDnsTOSetting
     Public Function GetSmtpTOSetting() As Long
         On Error Resume Next
-        Dim lSmtpTO As String
+        Dim sSmtpTO As String
         ' Defaults to 30 when SmtpTo is not stored; the same Val parsing as above applies.
-        lSmtpTO = GetSetting("EasyEmailSender", "Settings", "SmtpTo", "30")
-        GetSmtpTOSetting = Val(lSmtpTO)
+        sSmtpTO = GetSetting("EasyEmailSender", "Settings", "SmtpTo", "30")
+        GetSmtpTOSetting = Val(sSmtpTO)
     End Function
     Public Function GetTempFilePath() As String
         On Error Resume Next
