@@ -864,7 +864,8 @@ Partial Public Class frmEmailWizard
 
     ''' <summary>
     ''' Sends to, or in test mode only checks, one recipient and records the outcome in rec.
-    ''' The session log joins its fields with plain commas, so the comments written here hold none.
+    ''' The session log joins its fields with plain commas, one row a line, so the comments written
+    ''' here hold no comma and no line break.
     ''' </summary>
     Private Sub SendOneEmail(ByVal rec As EmailRecord, ByVal ThreadIndex As Integer)
       Dim smtp As New EASendMail.SmtpClient
@@ -923,14 +924,14 @@ Partial Public Class frmEmailWizard
               rec.SessionLog &= ex.Message
               Exit For
             Catch ex As Exception
-              rec.Comments = "Delivery failed: " & Replace(ex.Message, ",", ";")
+              rec.Comments = "Delivery failed: " & Replace(Replace(Replace(ex.Message, ",", ";"), vbCr, ""), vbLf, " ")
               rec.SessionLog &= sMx & ": " & ex.Message & vbCrLf
             End Try
           Next
         End If
       Catch ex As Exception
         rec.ValidAddress = False
-        rec.Comments = "Delivery failed: " & Replace(ex.Message, ",", ";")
+        rec.Comments = "Delivery failed: " & Replace(Replace(Replace(ex.Message, ",", ";"), vbCr, ""), vbLf, " ")
         rec.SessionLog &= ex.Message
       End Try
 

@@ -4,9 +4,9 @@ Imports System.Text
 Imports System.Threading
 
 ''' <summary>
-''' A small SMTP server on 127.0.0.1:25 for the tests: it takes EHLO/HELO, AUTH LOGIN and PLAIN,
-''' MAIL, RCPT (refusing the addresses in Refused), DATA, RSET, NOOP and QUIT, and keeps each
-''' message's text and every login.
+''' A small SMTP server on 127.0.0.1:25 for the tests: it takes EHLO/HELO, AUTH LOGIN and PLAIN
+''' (refusing each login when RefuseLogins is set), MAIL, RCPT (refusing the addresses in Refused),
+''' DATA, RSET, NOOP and QUIT, and keeps each message's text and every login.
 ''' </summary>
 Public Class LocalSmtp
     Implements IDisposable
@@ -17,6 +17,7 @@ Public Class LocalSmtp
     Public ReadOnly Commands As New List(Of String)
     ''' <summary>Milliseconds the server waits before it answers a message.</summary>
     Public Delay As Integer
+    Public RefuseLogins As Boolean
     Private ReadOnly Listener As New TcpListener(IPAddress.Loopback, 25)
 
     Public Sub New()
@@ -84,7 +85,7 @@ Public Class LocalSmtp
                                 Dim pass As String = reader.ReadLine()
                                 AddLogin(Encoding.UTF8.GetString(Convert.FromBase64String(user)) & ":" & Encoding.UTF8.GetString(Convert.FromBase64String(pass)))
                             End If
-                            writer.WriteLine("235 Authenticated")
+                            writer.WriteLine(If(RefuseLogins, "535 5.7.8 Authentication credentials invalid", "235 Authenticated"))
                         Case "RCPT"
                             Dim address As String = line.Substring(line.IndexOf("<"c) + 1).TrimEnd(">"c)
                             writer.WriteLine(If(Refused.Contains(address), "550 No such user", "250 OK"))

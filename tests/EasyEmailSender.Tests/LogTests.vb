@@ -37,6 +37,26 @@ Public Class LogTests
     End Sub
 
     <Fact>
+    Public Sub ExportKeepsFiveFieldsWhenTheRelayRefusesTheLogin()
+        UI.Run(Sub()
+                   SendTests.UseLocalRelay("wrong")
+                   Dim f As frmEmailWizard
+                   Using smtp As New LocalSmtp With {.RefuseLogins = True}
+                       f = SendTests.ReachSendPage({"ann@nomx.net", "bob@nomx.net"})
+                       SendTests.SendAndWait(f)
+                   End Using
+                   Dim csv = Path.Combine(Path.GetDirectoryName(TempFile("x.txt")), "refused.csv")
+                   Reply(PickFiles(csv))
+                   f.ToolStripMenuItemExportLog.PerformClick()
+                   Dim lines = File.ReadAllLines(csv)
+                   Assert.Equal(3, lines.Length)
+                   Assert.All(lines, Sub(l) Assert.Equal(5, l.Split(","c).Length))
+                   Assert.Contains(lines, Function(l) l.StartsWith("ann@nomx.net,IN-VALID,Delivery failed: 535 5.7.8 Authentication credentials invalid,localhost,"))
+                   f.Hide()
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ViewSessionLogAndLogViewerShowTheRows()
         UI.Run(Sub()
                    Dim f = AfterSendRun()

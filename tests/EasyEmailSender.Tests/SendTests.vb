@@ -11,6 +11,17 @@ Public Class SendTests
         SaveSetting("EasyEmailSender", "Settings", "SmtpTo", "10")
     End Sub
 
+    ''' <summary>Settings for sending through the local SMTP server as a relay, logging in as mailer.</summary>
+    Friend Shared Sub UseLocalRelay(ByVal password As String)
+        UseLocalServers()
+        SaveSetting("EasyEmailSender", "Settings", "SendingMethod", "1")
+        SaveSetting("EasyEmailSender", "Settings", "Server", "localhost")
+        SaveSetting("EasyEmailSender", "Settings", "Port", "25")
+        SaveSetting("EasyEmailSender", "Settings", "SmtpAuth", "True")
+        SaveSetting("EasyEmailSender", "Settings", "Username", "mailer")
+        SaveSetting("EasyEmailSender", "Settings", "Password", ProtectSetting(password))
+    End Sub
+
     ''' <summary>
     ''' Walks the wizard as a user does: typed recipients, remove-list addresses, excluded domains,
     ''' then the message form, and stops on the send page; onListPage acts on the recipient page and
@@ -100,13 +111,7 @@ Public Class SendTests
     <Fact>
     Public Sub RelayLogsInAndSendsThroughTheServer()
         UI.Run(Sub()
-                   UseLocalServers()
-                   SaveSetting("EasyEmailSender", "Settings", "SendingMethod", "1")
-                   SaveSetting("EasyEmailSender", "Settings", "Server", "localhost")
-                   SaveSetting("EasyEmailSender", "Settings", "Port", "25")
-                   SaveSetting("EasyEmailSender", "Settings", "SmtpAuth", "True")
-                   SaveSetting("EasyEmailSender", "Settings", "Username", "mailer")
-                   SaveSetting("EasyEmailSender", "Settings", "Password", ProtectSetting("secret"))
+                   UseLocalRelay("secret")
                    Using smtp As New LocalSmtp
                        Dim f = ReachSendPage({"ann@nomx.net", "bob@nomx.net"})
                        SendAndWait(f)
